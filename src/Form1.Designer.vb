@@ -1,0 +1,63 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents _txtDay_21 As System.Windows.Forms.TextBox
+    Public WithEvents g23 As System.Windows.Forms.Label
+    Public WithEvents g22 As System.Windows.Forms.Label
+    Public WithEvents _txtDay_22 As System.Windows.Forms.TextBox
+    Public WithEvents _txtDay_23 As System.Windows.Forms.TextBox
+    Public WithEvents g25 As System.Windows.Forms.Label
+    Public WithEvents g24 As System.Windows.Forms.Label
+    Public WithEvents _txtDay_32 As System.Windows.Forms.TextBox
+    Public WithEvents g33 As System.Windows.Forms.Label
+    Public WithEvents _txtDay_31 As System.Windows.Forms.TextBox
+    Public WithEvents g34 As System.Windows.Forms.Label
+    Public WithEvents _txtDay_34 As System.Windows.Forms.TextBox
+    Public WithEvents g35 As System.Windows.Forms.Label
+    Public WithEvents _txtDay_33 As System.Windows.Forms.TextBox
+    Public WithEvents _txtDay_24 As System.Windows.Forms.TextBox
+    Public WithEvents _txtDay_15 As System.Windows.Forms.TextBox
+    Friend WithEvents nxtBtn As System.Windows.Forms.Button
+    Public WithEvents g16 As System.Windows.Forms.Label
+    Friend WithEvents bkBtn As System.Windows.Forms.Button
+    Public WithEvents g17 As System.Windows.Forms.Label
+    Public WithEvents _txtDay_25 As System.Windows.Forms.TextBox
+    Public WithEvents _txtDay_14 As System.Windows.Forms.TextBox
+    Public WithEvents _txtDay_26 As System.Windows.Forms.TextBox
+    Public WithEvents g27 As System.Windows.Forms.Label
+    Public WithEvents g26 As System.Windows.Forms.Label
+    Public WithEvents _txtDay_27 As System.Windows.Forms.TextBox
+    Public WithEvents g15 As System.Windows.Forms.Label
+    Public WithEvents g28 As System.Windows.Forms.Label
+    Public WithEvents _txtDay_36 As System.Windows.Forms.TextBox
+    Public WithEvents g38 As System.Windows.Forms.Label
+    Public WithEvents g37 As System.Windows.Forms.Label
+    Public WithEvents _txtDay_38 As System.Windows.Forms.TextBox
+    Public WithEvents g39 As System.Windows.Forms.Label
+    Public WithEvents _txtDay_37 As System.Windows.Forms.TextBox
+    Public WithEvents _txtDay_35 As System.Windows.Forms.TextBox
+    Friend WithEvents HeaderLable As System.Windows.Forms.Label
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Public WithEvents g36 As System.Windows.Forms.Label
+    Friend WithEvents HeaderPanel As System.Windows.Forms.Panel
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Public WithEvents _txtDay_29 As System.Windows.Forms.TextBox
+    Public WithEvents g30 As System.Windows.Forms.Label
+    Public WithEvents _txtDay_28 As System.Windows.Forms.TextBox
+    Public WithEvents g31 As System.Windows.Forms.Label
+    Public WithEvents g32 As System.Windows.Forms.Label
+    Public WithEvents _txtDay_39 As System.Windows.Forms.TextBox
+    Public WithEvents _txtDay_30 As System.Windows.Forms.TextBox
+    Public WithEvents _txtDay_40 As System.Windows.Forms.TextBox
+    Public WithEvents g41 As System.Windows.Forms.Label
+    Public WithEvents g40 As System.Windows.Forms.Label
+    Public WithEvents _txtDay_41 As System.Windows.Forms.TextBox
+    Public WithEvents g29 As System.Windows.Forms.Label
+    Public WithEvents g42 As System.Windows.Forms.Label
+    Public WithEvents _txtDay_16 As System.Windows.Forms.TextBox
+    Public WithEvents _txtDay_2 As System.Windows.Forms.TextBox
+    Public WithEvents g03 As System.Windows.Forms.Label
+    Public WithEvents _txtDay_1 As System.Windows.Forms.TextBox
+    Public WithEvents _txtDay_3 As System.Windows.Forms.TextBox
+
+End Class
