@@ -1,0 +1,77 @@
+Imports System.IO
+Imports System.Reflection
+Imports Mono.Data.Sqlite
+Imports Xunit
+
+' Windows Forms is driven from one test at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Friend Module Helpers
+
+    ''' <summary>Points the program at a fresh copy of the shipped DATI.mdb and returns its path.</summary>
+    Function FreshDatabase() As String
+        Dim copy As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".mdb")
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DATI.mdb"), copy)
+        CALENDARIO.Module1.DATAB = copy
+        Return copy
+    End Function
+
+    ''' <summary>Shows an agenda window as File > Agenda does, on its own database copy.</summary>
+    Function ShowAgenda() As CALENDARIO.Form1
+        FreshDatabase()
+        Dim f As New CALENDARIO.Form1
+        f.Show()
+        Return f
+    End Function
+
+    ''' <summary>Raises a control's event the way Windows does, through its protected On... method.</summary>
+    Sub Raise(target As Control, method As String)
+        GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, New Object() {EventArgs.Empty})
+    End Sub
+
+    Function DayLabel(f As Form, cell As Integer) As Label
+        Return CType(f.Controls.Find("g" & (cell + 1).ToString("00"), True)(0), Label)
+    End Function
+
+    Function DayBox(f As Form, cell As Integer) As TextBox
+        Return CType(f.Controls.Find("_txtDay_" & cell, True)(0), TextBox)
+    End Function
+
+    ''' <summary>The cell whose label shows the given day number.</summary>
+    Function CellOf(f As Form, day As Integer) As Integer
+        For cell As Integer = 0 To 41
+            If DayLabel(f, cell).Text = day.ToString("00") Then Return cell
+        Next
+        Throw New Xunit.Sdk.XunitException("day " & day & " is not in the grid")
+    End Function
+
+    ''' <summary>Checks the whole grid against the calendar: Sunday-first columns, two-digit day
+    ''' numbers, "-" and a disabled box outside the month, yellow on today's day number.</summary>
+    Sub AssertMonth(f As Form, month As Integer, year As Integer)
+        Dim first As Integer = Weekday(New Date(year, month, 1)) - 1
+        Dim days As Integer = Date.DaysInMonth(year, month)
+        For cell As Integer = 0 To 41
+            Dim day As Integer = cell - first + 1
+            Dim expected As String = If(day >= 1 AndAlso day <= days, day.ToString("00"), "-")
+            Assert.Equal(expected, DayLabel(f, cell).Text)
+            Assert.Equal(expected <> "-", DayBox(f, cell).Enabled)
+            Assert.Equal(If(expected = Date.Now.Day.ToString("00"), Color.Yellow, Color.White), DayBox(f, cell).BackColor)
+        Next
+    End Sub
+
+    ''' <summary>Every row of AXEND as giorno|mese|anno|note|casella.</summary>
+    Function Rows(database As String) As List(Of String)
+        Dim result As New List(Of String)
+        Using connection As New SqliteConnection("Data Source=" & database)
+            connection.Open()
+            Using command As New SqliteCommand("SELECT giorno, mese, anno, note, casella FROM AXEND", connection)
+                Using reader As SqliteDataReader = command.ExecuteReader()
+                    While reader.Read()
+                        result.Add(String.Join("|", reader(0), reader(1), reader(2), reader(3), reader(4)))
+                    End While
+                End Using
+            End Using
+        End Using
+        Return result
+    End Function
+End Module
