@@ -8,12 +8,14 @@ Imports Xunit
 
 Friend Module Helpers
 
-    ''' <summary>Points the program at a fresh copy of the shipped DATI.mdb and returns its path.</summary>
+    ''' <summary>Points the program at a fresh copy of the shipped DATI.mdb, in a folder of its own
+    ''' and named as Module1 names it (folder & "\DATI.mdb"), and returns that name.</summary>
     Function FreshDatabase() As String
-        Dim copy As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".mdb")
-        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DATI.mdb"), copy)
-        CALENDARIO.Module1.DATAB = copy
-        Return copy
+        Dim folder As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DATI.mdb"), Path.Combine(folder, "DATI.mdb"))
+        CALENDARIO.Module1.DATAB = folder & "\DATI.mdb"
+        Return CALENDARIO.Module1.DATAB
     End Function
 
     ''' <summary>Shows an agenda window as File > Agenda does, on its own database copy.</summary>
@@ -59,10 +61,20 @@ Friend Module Helpers
         Next
     End Sub
 
+    Friend ReadOnly MonthNames() As String = {"Gennaio", "Febbraio", "Marzo", "Aprile", "Maggio", "Giugno", "Luglio", "Agosto", "Settembre", "Ottobre", "Novembre", "Dicembre"}
+
+    ''' <summary>Month number, month name in the list and in capitals, and the grid, all for one month.</summary>
+    Sub AssertShows(f As CALENDARIO.Form1, month As Integer, year As Integer)
+        Assert.Equal(CStr(month), f.TextBox1.Text)
+        Assert.Equal(MonthNames(month - 1).ToUpper(), f.Label1.Text)
+        Assert.Equal(MonthNames(month - 1), f.ComboBox1.Text)
+        AssertMonth(f, month, year)
+    End Sub
+
     ''' <summary>Every row of AXEND as giorno|mese|anno|note|casella.</summary>
     Function Rows(database As String) As List(Of String)
         Dim result As New List(Of String)
-        Using connection As New SqliteConnection("Data Source=" & database)
+        Using connection As New SqliteConnection("Data Source=" & database.Replace("\", "/"))
             connection.Open()
             Using command As New SqliteCommand("SELECT giorno, mese, anno, note, casella FROM AXEND", connection)
                 Using reader As SqliteDataReader = command.ExecuteReader()
