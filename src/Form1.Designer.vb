@@ -1,7 +1,7 @@
 Partial Class Form1
     Inherits System.Windows.Forms.Form
 
-    'Required by the Windows Form Designer. It can be modified using the Windows Form Designer.
+    'NOTE: The following procedure is required by the Windows Form Designer
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Me.HeaderPanel = New System.Windows.Forms.Panel
@@ -263,7 +263,6 @@ Partial Class Form1
         Me.NumericUpDown1.Minimum = New Decimal(New Integer() {1900, 0, 0, 0})
         Me.NumericUpDown1.Name = "NumericUpDown1"
         Me.NumericUpDown1.Size = New System.Drawing.Size(70, 20)
-        Me.NumericUpDown1.Value = New Decimal(New Integer() {1900, 0, 0, 0})
         '
         'TextBox1
         '
