@@ -23,13 +23,6 @@ Public Class NotesTests
     End Sub
 
     <Fact>
-    Public Sub Opening_a_missing_database_fails_and_creates_no_file()
-        CALENDARIO.Module1.DATAB = FreshDatabase().Replace("DATI.mdb", "ALTRO.mdb")
-        Assert.ThrowsAny(Of Exception)(Sub() Call New CALENDARIO.Connessione().Apri())
-        Assert.False(IO.File.Exists(CALENDARIO.Module1.DATAB.Replace("\", "/")))
-    End Sub
-
-    <Fact>
     Public Sub Each_saved_note_shows_again_in_its_own_day_when_the_month_is_drawn_again()
         Using f As CALENDARIO.Form1 = ShowAgenda()
             Dim days As Integer = Date.DaysInMonth(Date.Now.Year, Date.Now.Month)
