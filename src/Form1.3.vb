@@ -38,23 +38,23 @@ Partial Public Class Form1
         Pulisci()
 
         Dim conn As New Connessione
-        ' The same connection serves every day's query. Each reader is closed before the next
-        ' command runs on it.
-        conn.Apri()
         giorno = Date.Now
         ' This is today's day number as two digits: on the 5th, Format gives "05/..." and Mid
-        ' keeps "05". Only the day is kept. So the cell with that day number is highlighted in
-        ' whatever month and year the grid shows, not just the current month.
+        ' keeps "05". Only the day is kept, so it is cleared below for any other month or year.
         mese = Format(giorno, "dd/MM/yyyy")
         mese = Trim(Mid(mese, 1, 2))
       
         ' CInt throws on empty or non-numeric text in either box. A month outside 1–12 or a year
-        ' outside 1–9999 makes Date.DaysInMonth on the next line throw. Both failures happen after
-        ' the connection has been opened.
+        ' outside 1–9999 makes Date.DaysInMonth on the next line throw. Both failures happen before
+        ' the connection is opened.
         strCurrentMonth = CInt(TextBox1.Text)
         strCurrentYear = CInt(TextBox2.Text)
+        If strCurrentMonth <> Month(giorno) Or strCurrentYear <> Year(giorno) Then mese = ""
         '-------------------------
         intDateCount = Date.DaysInMonth(strCurrentYear, strCurrentMonth)
+        ' The same connection serves every day's query. Each reader is closed before the next
+        ' command runs on it.
+        conn.Apri()
         ' This builds the first of the month from text, for example "#1/3/yyyy#" for March. The
         ' day part is always 1, and the loop relies on it: each pass reads the weekday and the day
         ' number from this date, then moves it forward one day.
@@ -113,7 +113,7 @@ Partial Public Class Form1
                         ' Read, so an empty result leaves the text box as it was.
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_0.Text = DR.Item("note")
+                            _txtDay_0.Text = DR.Item("note").ToString
                             ' The reader is closed on both paths because the same connection runs
                             ' the next day's command. An OLE DB connection serves only one open
                             ' reader at a time.
@@ -146,7 +146,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_7.Text = DR.Item("note")
+                            _txtDay_7.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -171,7 +171,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_14.Text = DR.Item("note")
+                            _txtDay_14.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -196,7 +196,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_21.Text = DR.Item("note")
+                            _txtDay_21.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -221,7 +221,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_28.Text = DR.Item("note")
+                            _txtDay_28.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -249,7 +249,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_35.Text = DR.Item("note")
+                            _txtDay_35.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -279,7 +279,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_1.Text = DR.Item("note")
+                            _txtDay_1.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -316,7 +316,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_8.Text = DR.Item("note")
+                            _txtDay_8.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -341,7 +341,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_15.Text = DR.Item("note")
+                            _txtDay_15.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -366,7 +366,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_22.Text = DR.Item("note")
+                            _txtDay_22.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -391,7 +391,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_29.Text = DR.Item("note")
+                            _txtDay_29.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -416,7 +416,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_36.Text = DR.Item("note")
+                            _txtDay_36.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -444,7 +444,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_2.Text = DR.Item("note")
+                            _txtDay_2.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -480,7 +480,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_9.Text = DR.Item("note")
+                            _txtDay_9.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -505,7 +505,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_16.Text = DR.Item("note")
+                            _txtDay_16.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -530,7 +530,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_23.Text = DR.Item("note")
+                            _txtDay_23.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -555,7 +555,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_30.Text = DR.Item("note")
+                            _txtDay_30.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -580,7 +580,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_37.Text = DR.Item("note")
+                            _txtDay_37.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -608,7 +608,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_3.Text = DR.Item("note")
+                            _txtDay_3.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -648,7 +648,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_10.Text = DR.Item("note")
+                            _txtDay_10.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -673,7 +673,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_17.Text = DR.Item("note")
+                            _txtDay_17.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -698,7 +698,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_24.Text = DR.Item("note")
+                            _txtDay_24.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -723,7 +723,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_31.Text = DR.Item("note")
+                            _txtDay_31.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -748,7 +748,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_38.Text = DR.Item("note")
+                            _txtDay_38.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -776,7 +776,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_4.Text = DR.Item("note")
+                            _txtDay_4.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -822,7 +822,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_11.Text = DR.Item("note")
+                            _txtDay_11.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -847,7 +847,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_18.Text = DR.Item("note")
+                            _txtDay_18.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -872,7 +872,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_25.Text = DR.Item("note")
+                            _txtDay_25.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -897,7 +897,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_32.Text = DR.Item("note")
+                            _txtDay_32.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -922,7 +922,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_39.Text = DR.Item("note")
+                            _txtDay_39.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -950,7 +950,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_5.Text = DR.Item("note")
+                            _txtDay_5.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -999,7 +999,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_12.Text = DR.Item("note")
+                            _txtDay_12.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -1024,7 +1024,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_19.Text = DR.Item("note")
+                            _txtDay_19.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -1049,7 +1049,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_26.Text = DR.Item("note")
+                            _txtDay_26.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -1074,7 +1074,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_33.Text = DR.Item("note")
+                            _txtDay_33.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -1099,7 +1099,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_40.Text = DR.Item("note")
+                            _txtDay_40.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -1127,7 +1127,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_6.Text = DR.Item("note")
+                            _txtDay_6.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -1181,7 +1181,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_13.Text = DR.Item("note")
+                            _txtDay_13.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -1206,7 +1206,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_20.Text = DR.Item("note")
+                            _txtDay_20.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -1231,7 +1231,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_27.Text = DR.Item("note")
+                            _txtDay_27.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -1256,7 +1256,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_34.Text = DR.Item("note")
+                            _txtDay_34.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else
@@ -1281,7 +1281,7 @@ Partial Public Class Form1
                         Dim DR As OleDbDataReader = cmd.ExecuteReader
                         DR.Read()
                         If DR.HasRows Then
-                            _txtDay_41.Text = DR.Item("note")
+                            _txtDay_41.Text = DR.Item("note").ToString
                             DR.Close()
                             Exit Try
                         Else

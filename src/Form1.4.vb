@@ -280,14 +280,15 @@ Partial Public Class Form1
     End Sub
 
     Private Sub NumericUpDown1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown1.Click
-        ' Label2, the year used to key notes, is set only here on Click. ValueChanged updates
-        ' TextBox2 alone, so the two can differ until the control is clicked.
+        ' Label2, the year used to key notes, is set here and on every ValueChanged, so typing a
+        ' year or using the arrow keys keys the notes under it too. The grid is redrawn on Click.
         Label2.Text = NumericUpDown1.Value
         Call CheckDates(TextBox1.Text, TextBox2.Text)
     End Sub
 
     Private Sub NumericUpDown1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown1.ValueChanged
         TextBox2.Text = NumericUpDown1.Value
+        Label2.Text = NumericUpDown1.Value
     End Sub
 
     Private Sub HeaderLable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HeaderLable.Click
@@ -330,9 +331,8 @@ Partial Public Class Form1
             ' The select only tests whether a matching row exists. If several rows share the same
             ' day, month and year, UPDATE and DELETE act on all of them.
             If rs.HasRows Then
-                ' Only a truly empty box deletes. A box holding just spaces is not "" here, so it
-                ' is saved as an empty trimmed note instead.
-                If _txtDay_0.Text <> "" Then
+                ' An empty box, or one holding only spaces, deletes.
+                If _txtDay_0.Text.Trim <> "" Then
                     ' In UPDATE the note comes first, then day, month and year. Reordering these
                     ' calls would write the day into the note column.
                     Dim sql As String = "UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?"
@@ -355,7 +355,7 @@ Partial Public Class Form1
                     rs.Close()
                 End If
             Else
-                If _txtDay_0.Text <> "" Then
+                If _txtDay_0.Text.Trim <> "" Then
                     ' In INSERT the order is day, month, year, note. Casella gets this box's own
                     ' name as a literal rather than a parameter, so each handler writes a
                     ' different constant.
@@ -393,7 +393,7 @@ Partial Public Class Form1
             Dim rs As OleDb.OleDbDataReader = com.ExecuteReader()
             rs.Read()
             If rs.HasRows Then
-                If _txtDay_6.Text <> "" Then
+                If _txtDay_6.Text.Trim <> "" Then
                     Dim sql As String = "UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?"
                     Dim comando As OleDb.OleDbCommand = New OleDb.OleDbCommand(sql, conn.connessione)
                     comando.Parameters.AddWithValue("?", _txtDay_6.Text.Trim())
@@ -412,7 +412,7 @@ Partial Public Class Form1
                     rs.Close()
                 End If
             Else
-                If _txtDay_6.Text <> "" Then
+                If _txtDay_6.Text.Trim <> "" Then
                     Dim sql As String = "INSERT INTO AXEND(" & "[giorno]," & "[mese]," & "[anno]," & "[note]," & "[casella])" & "VALUES (?, ?, ?, ?, " & "'" & "_txtDay_6')"
                     Dim comando As OleDb.OleDbCommand = New OleDb.OleDbCommand(sql, conn.connessione)
                     comando.Parameters.AddWithValue("?", g07.Text.Trim())
@@ -447,7 +447,7 @@ Partial Public Class Form1
             Dim rs As OleDb.OleDbDataReader = com.ExecuteReader()
             rs.Read()
             If rs.HasRows Then
-                If _txtDay_1.Text <> "" Then
+                If _txtDay_1.Text.Trim <> "" Then
                     Dim sql As String = "UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?"
                     Dim comando As OleDb.OleDbCommand = New OleDb.OleDbCommand(sql, conn.connessione)
                     comando.Parameters.AddWithValue("?", _txtDay_1.Text.Trim())
@@ -466,7 +466,7 @@ Partial Public Class Form1
                     rs.Close()
                 End If
             Else
-                If _txtDay_1.Text <> "" Then
+                If _txtDay_1.Text.Trim <> "" Then
                     Dim sql As String = "INSERT INTO AXEND(" & "[giorno]," & "[mese]," & "[anno]," & "[note]," & "[casella])" & "VALUES (?, ?, ?, ?, " & "'" & "_txtDay_1')"
                     Dim comando As OleDb.OleDbCommand = New OleDb.OleDbCommand(sql, conn.connessione)
                     comando.Parameters.AddWithValue("?", g02.Text.Trim())
@@ -501,7 +501,7 @@ Partial Public Class Form1
             Dim rs As OleDb.OleDbDataReader = com.ExecuteReader()
             rs.Read()
             If rs.HasRows Then
-                If _txtDay_2.Text <> "" Then
+                If _txtDay_2.Text.Trim <> "" Then
                     Dim sql As String = "UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?"
                     Dim comando As OleDb.OleDbCommand = New OleDb.OleDbCommand(sql, conn.connessione)
                     comando.Parameters.AddWithValue("?", _txtDay_2.Text.Trim())
@@ -520,7 +520,7 @@ Partial Public Class Form1
                     rs.Close()
                 End If
             Else
-                If _txtDay_2.Text <> "" Then
+                If _txtDay_2.Text.Trim <> "" Then
                     Dim sql As String = "INSERT INTO AXEND(" & "[giorno]," & "[mese]," & "[anno]," & "[note]," & "[casella])" & "VALUES (?, ?, ?, ?, " & "'" & "_txtDay_2')"
                     Dim comando As OleDb.OleDbCommand = New OleDb.OleDbCommand(sql, conn.connessione)
                     comando.Parameters.AddWithValue("?", g03.Text.Trim())

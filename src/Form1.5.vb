@@ -29,10 +29,8 @@ Partial Public Class Form1
             ' HasRows reports whether the SELECT matched any row, whatever the Read call above
             ' returned. It alone decides between update or delete and insert.
             If rdr1.HasRows Then
-                ' This test uses the untrimmed text, so a box holding only spaces does not count
-                ' as cleared. It takes the update path and stores an empty note once Trim is
-                ' applied.
-                If Not _txtDay_3.Text = "" Then
+                ' A box holding only spaces counts as cleared, like an empty one.
+                If Not _txtDay_3.Text.Trim = "" Then
                     Dim sqlUp As String = "UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?"
                     Dim comando2Up As OleDbCommand = New OleDbCommand(sqlUp, bridge.connessione)
                     ' OLE DB binds ? placeholders by position, not by name, and the @ names are
@@ -55,9 +53,8 @@ Partial Public Class Form1
                     rdr1.Close()
                 End If
             Else
-                ' As above, a box holding only spaces passes this test and inserts a row with an
-                ' empty note.
-                If Not _txtDay_3.Text = "" Then
+                ' As above, a box holding only spaces inserts nothing.
+                If Not _txtDay_3.Text.Trim = "" Then
                     ' casella is written as a literal control name inside the SQL, not as a
                     ' parameter, so renaming the box leaves older rows with the former name. It is
                     ' set only on insert, and the lookup and update never read it.
@@ -101,7 +98,7 @@ Partial Public Class Form1
             Dim rdr1 As OleDbDataReader = comando1.ExecuteReader()
             rdr1.Read()
             If rdr1.HasRows Then
-                If Not _txtDay_4.Text = "" Then
+                If Not _txtDay_4.Text.Trim = "" Then
                     Dim sqlUp As String = "UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?"
                     Dim comando2Up As OleDbCommand = New OleDbCommand(sqlUp, bridge.connessione)
                     ' The note goes first here as well, to match the positional UPDATE
@@ -122,7 +119,7 @@ Partial Public Class Form1
                     rdr1.Close()
                 End If
             Else
-                If Not _txtDay_4.Text = "" Then
+                If Not _txtDay_4.Text.Trim = "" Then
                     Dim sqlIns As String = "INSERT INTO AXEND([giorno],[mese],[anno],[note],[casella])VALUES (?, ?, ?, ?, '_txtDay_4')"
                     Dim comando2 As OleDbCommand = New OleDbCommand(sqlIns, bridge.connessione)
                     comando2.Parameters.AddWithValue("@giorno", g05.Text.Trim)
@@ -157,7 +154,7 @@ Partial Public Class Form1
             Dim rdr1 As OleDbDataReader = comando1.ExecuteReader()
             rdr1.Read()
             If rdr1.HasRows Then
-                If Not _txtDay_5.Text = "" Then
+                If Not _txtDay_5.Text.Trim = "" Then
                     Dim sqlUp As String = "UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?"
                     Dim comando2Up As OleDbCommand = New OleDbCommand(sqlUp, bridge.connessione)
                     ' The note goes first here as well, to match the positional UPDATE
@@ -178,7 +175,7 @@ Partial Public Class Form1
                     rdr1.Close()
                 End If
             Else
-                If Not _txtDay_5.Text = "" Then
+                If Not _txtDay_5.Text.Trim = "" Then
                     Dim sqlIns As String = "INSERT INTO AXEND([giorno],[mese],[anno],[note],[casella])VALUES (?, ?, ?, ?, '_txtDay_5')"
                     Dim comando2 As OleDbCommand = New OleDbCommand(sqlIns, bridge.connessione)
                     comando2.Parameters.AddWithValue("@giorno", g06.Text.Trim)
@@ -213,7 +210,7 @@ Partial Public Class Form1
             Dim rdr1 As OleDbDataReader = comando1.ExecuteReader()
             rdr1.Read()
             If rdr1.HasRows Then
-                If Not _txtDay_7.Text = "" Then
+                If Not _txtDay_7.Text.Trim = "" Then
                     Dim sqlUp As String = "UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?"
                     Dim comando2Up As OleDbCommand = New OleDbCommand(sqlUp, bridge.connessione)
                     ' The note goes first here as well, to match the positional UPDATE
@@ -234,7 +231,7 @@ Partial Public Class Form1
                     rdr1.Close()
                 End If
             Else
-                If Not _txtDay_7.Text = "" Then
+                If Not _txtDay_7.Text.Trim = "" Then
                     Dim sqlIns As String = "INSERT INTO AXEND([giorno],[mese],[anno],[note],[casella])VALUES (?, ?, ?, ?, '_txtDay_7')"
                     Dim comando2 As OleDbCommand = New OleDbCommand(sqlIns, bridge.connessione)
                     comando2.Parameters.AddWithValue("@giorno", g08.Text.Trim)
@@ -269,7 +266,7 @@ Partial Public Class Form1
             Dim rdr1 As OleDbDataReader = comando1.ExecuteReader()
             rdr1.Read()
             If rdr1.HasRows Then
-                If Not _txtDay_8.Text = "" Then
+                If Not _txtDay_8.Text.Trim = "" Then
                     Dim sqlUp As String = "UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?"
                     Dim comando2Up As OleDbCommand = New OleDbCommand(sqlUp, bridge.connessione)
                     ' The note goes first here as well, to match the positional UPDATE
@@ -290,7 +287,7 @@ Partial Public Class Form1
                     rdr1.Close()
                 End If
             Else
-                If Not _txtDay_8.Text = "" Then
+                If Not _txtDay_8.Text.Trim = "" Then
                     Dim sqlIns As String = "INSERT INTO AXEND([giorno],[mese],[anno],[note],[casella])VALUES (?, ?, ?, ?, '_txtDay_8')"
                     Dim comando2 As OleDbCommand = New OleDbCommand(sqlIns, bridge.connessione)
                     comando2.Parameters.AddWithValue("@giorno", g09.Text.Trim)
@@ -325,7 +322,7 @@ Partial Public Class Form1
             Dim rdr1 As OleDbDataReader = comando1.ExecuteReader()
             rdr1.Read()
             If rdr1.HasRows Then
-                If Not _txtDay_9.Text = "" Then
+                If Not _txtDay_9.Text.Trim = "" Then
                     Dim sqlUp As String = "UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?"
                     Dim comando2Up As OleDbCommand = New OleDbCommand(sqlUp, bridge.connessione)
                     ' The note goes first here as well, to match the positional UPDATE
@@ -346,7 +343,7 @@ Partial Public Class Form1
                     rdr1.Close()
                 End If
             Else
-                If Not _txtDay_9.Text = "" Then
+                If Not _txtDay_9.Text.Trim = "" Then
                     Dim sqlIns As String = "INSERT INTO AXEND([giorno],[mese],[anno],[note],[casella])VALUES (?, ?, ?, ?, '_txtDay_9')"
                     Dim comando2 As OleDbCommand = New OleDbCommand(sqlIns, bridge.connessione)
                     comando2.Parameters.AddWithValue("@giorno", g10.Text.Trim)
@@ -381,7 +378,7 @@ Partial Public Class Form1
             Dim rdr1 As OleDbDataReader = comando1.ExecuteReader()
             rdr1.Read()
             If rdr1.HasRows Then
-                If Not _txtDay_10.Text = "" Then
+                If Not _txtDay_10.Text.Trim = "" Then
                     Dim sqlUp As String = "UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?"
                     Dim comando2Up As OleDbCommand = New OleDbCommand(sqlUp, bridge.connessione)
                     ' The note goes first here as well, to match the positional UPDATE
@@ -402,7 +399,7 @@ Partial Public Class Form1
                     rdr1.Close()
                 End If
             Else
-                If Not _txtDay_10.Text = "" Then
+                If Not _txtDay_10.Text.Trim = "" Then
                     Dim sqlIns As String = "INSERT INTO AXEND([giorno],[mese],[anno],[note],[casella])VALUES (?, ?, ?, ?, '_txtDay_10')"
                     Dim comando2 As OleDbCommand = New OleDbCommand(sqlIns, bridge.connessione)
                     comando2.Parameters.AddWithValue("@giorno", g11.Text.Trim)
@@ -437,7 +434,7 @@ Partial Public Class Form1
             Dim rdr1 As OleDbDataReader = comando1.ExecuteReader()
             rdr1.Read()
             If rdr1.HasRows Then
-                If Not _txtDay_11.Text = "" Then
+                If Not _txtDay_11.Text.Trim = "" Then
                     Dim sqlUp As String = "UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?"
                     Dim comando2Up As OleDbCommand = New OleDbCommand(sqlUp, bridge.connessione)
                     ' The note goes first here as well, to match the positional UPDATE
@@ -458,7 +455,7 @@ Partial Public Class Form1
                     rdr1.Close()
                 End If
             Else
-                If Not _txtDay_11.Text = "" Then
+                If Not _txtDay_11.Text.Trim = "" Then
                     Dim sqlIns As String = "INSERT INTO AXEND([giorno],[mese],[anno],[note],[casella])VALUES (?, ?, ?, ?, '_txtDay_11')"
                     Dim comando2 As OleDbCommand = New OleDbCommand(sqlIns, bridge.connessione)
                     comando2.Parameters.AddWithValue("@giorno", g12.Text.Trim)
@@ -493,7 +490,7 @@ Partial Public Class Form1
             Dim rdr1 As OleDbDataReader = comando1.ExecuteReader()
             rdr1.Read()
             If rdr1.HasRows Then
-                If Not _txtDay_12.Text = "" Then
+                If Not _txtDay_12.Text.Trim = "" Then
                     Dim sqlUp As String = "UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?"
                     Dim comando2Up As OleDbCommand = New OleDbCommand(sqlUp, bridge.connessione)
                     ' The note goes first here as well, to match the positional UPDATE
@@ -514,7 +511,7 @@ Partial Public Class Form1
                     rdr1.Close()
                 End If
             Else
-                If Not _txtDay_12.Text = "" Then
+                If Not _txtDay_12.Text.Trim = "" Then
                     Dim sqlIns As String = "INSERT INTO AXEND([giorno],[mese],[anno],[note],[casella])VALUES (?, ?, ?, ?, '_txtDay_12')"
                     Dim comando2 As OleDbCommand = New OleDbCommand(sqlIns, bridge.connessione)
                     comando2.Parameters.AddWithValue("@giorno", g13.Text.Trim)

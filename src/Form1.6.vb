@@ -33,9 +33,8 @@ Partial Public Class Form1
             ' delete path and the insert path.
             rdr.Read()
             If rdr.HasRows Then
-                ' Only an exactly empty box counts as empty. A box holding only spaces takes the
-                ' update path and, after Trim, stores an empty note.
-                If _txtDay_13.Text <> "" Then
+                ' A box holding only spaces counts as empty, like an empty one.
+                If _txtDay_13.Text.Trim <> "" Then
                     ' The note's ? comes before the WHERE marks, so its parameter is added first.
                     ' Reordering these calls would bind values to the wrong columns. The UPDATE
                     ' changes every row matching day, month and year and leaves casella as it is.
@@ -62,7 +61,7 @@ Partial Public Class Form1
                 End If
 
             Else
-                If _txtDay_13.Text <> "" Then
+                If _txtDay_13.Text.Trim <> "" Then
                     ' Positional order here is day, month, year, note. casella is not a parameter
                     ' but the literal box name, so each handler writes its own name.
                     Dim mSql2 As String = "INSERT INTO AXEND([giorno],[mese],[anno],[note],[casella])VALUES (?, ?, ?, ?, '_txtDay_13')"
@@ -117,7 +116,7 @@ Partial Public Class Form1
 
             rdr.Read()
             If rdr.HasRows Then
-                If _txtDay_14.Text <> "" Then
+                If _txtDay_14.Text.Trim <> "" Then
                     Dim mSql2 As String = "UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?"
                     Dim cmd2 As New OleDbCommand(mSql2, conn.connessione)
                     cmd2.Parameters.AddWithValue("@note", _txtDay_14.Text.Trim)
@@ -137,7 +136,7 @@ Partial Public Class Form1
                 End If
 
             Else
-                If _txtDay_14.Text <> "" Then
+                If _txtDay_14.Text.Trim <> "" Then
                     ' The literal must stay this box's own name, _txtDay_14.
                     Dim mSql2 As String = "INSERT INTO AXEND([giorno],[mese],[anno],[note],[casella])VALUES (?, ?, ?, ?, '_txtDay_14')"
                     Dim cmd2 As New OleDbCommand(mSql2, conn.connessione)
@@ -187,7 +186,7 @@ Partial Public Class Form1
 
             rdr.Read()
             If rdr.HasRows Then
-                If _txtDay_15.Text <> "" Then
+                If _txtDay_15.Text.Trim <> "" Then
                     Dim mSql2 As String = "UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?"
                     Dim cmd2 As New OleDbCommand(mSql2, conn.connessione)
                     cmd2.Parameters.AddWithValue("@note", _txtDay_15.Text.Trim)
@@ -207,7 +206,7 @@ Partial Public Class Form1
                 End If
 
             Else
-                If _txtDay_15.Text <> "" Then
+                If _txtDay_15.Text.Trim <> "" Then
                     ' The literal must stay this box's own name, _txtDay_15.
                     Dim mSql2 As String = "INSERT INTO AXEND([giorno],[mese],[anno],[note],[casella])VALUES (?, ?, ?, ?, '_txtDay_15')"
                     Dim cmd2 As New OleDbCommand(mSql2, conn.connessione)
@@ -255,7 +254,7 @@ Partial Public Class Form1
 
             rdr.Read()
             If rdr.HasRows Then
-                If _txtDay_16.Text <> "" Then
+                If _txtDay_16.Text.Trim <> "" Then
                     Dim mSql2 As String = "UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?"
                     Dim cmd2 As New OleDbCommand(mSql2, conn.connessione)
                     cmd2.Parameters.AddWithValue("@note", _txtDay_16.Text.Trim)
@@ -275,7 +274,7 @@ Partial Public Class Form1
                 End If
 
             Else
-                If _txtDay_16.Text <> "" Then
+                If _txtDay_16.Text.Trim <> "" Then
                     ' The literal must stay this box's own name, _txtDay_16.
                     Dim mSql2 As String = "INSERT INTO AXEND([giorno],[mese],[anno],[note],[casella])VALUES (?, ?, ?, ?, '_txtDay_16')"
                     Dim cmd2 As New OleDbCommand(mSql2, conn.connessione)
@@ -323,7 +322,7 @@ Partial Public Class Form1
 
             rdr.Read()
             If rdr.HasRows Then
-                If _txtDay_17.Text <> "" Then
+                If _txtDay_17.Text.Trim <> "" Then
                     Dim mSql2 As String = "UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?"
                     Dim cmd2 As New OleDbCommand(mSql2, conn.connessione)
                     cmd2.Parameters.AddWithValue("@note", _txtDay_17.Text.Trim)
@@ -343,7 +342,7 @@ Partial Public Class Form1
                 End If
 
             Else
-                If _txtDay_17.Text <> "" Then
+                If _txtDay_17.Text.Trim <> "" Then
                     ' The literal must stay this box's own name, _txtDay_17.
                     Dim mSql2 As String = "INSERT INTO AXEND([giorno],[mese],[anno],[note],[casella])VALUES (?, ?, ?, ?, '_txtDay_17')"
                     Dim cmd2 As New OleDbCommand(mSql2, conn.connessione)
@@ -391,7 +390,7 @@ Partial Public Class Form1
 
             rdr.Read()
             If rdr.HasRows Then
-                If _txtDay_18.Text <> "" Then
+                If _txtDay_18.Text.Trim <> "" Then
                     Dim mSql2 As String = "UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?"
                     Dim cmd2 As New OleDbCommand(mSql2, conn.connessione)
                     cmd2.Parameters.AddWithValue("@note", _txtDay_18.Text.Trim)
@@ -411,7 +410,7 @@ Partial Public Class Form1
                 End If
 
             Else
-                If _txtDay_18.Text <> "" Then
+                If _txtDay_18.Text.Trim <> "" Then
                     ' The literal must stay this box's own name, _txtDay_18.
                     Dim mSql2 As String = "INSERT INTO AXEND([giorno],[mese],[anno],[note],[casella])VALUES (?, ?, ?, ?, '_txtDay_18')"
                     Dim cmd2 As New OleDbCommand(mSql2, conn.connessione)
@@ -459,7 +458,7 @@ Partial Public Class Form1
 
             rdr.Read()
             If rdr.HasRows Then
-                If _txtDay_19.Text <> "" Then
+                If _txtDay_19.Text.Trim <> "" Then
                     Dim mSql2 As String = "UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?"
                     Dim cmd2 As New OleDbCommand(mSql2, conn.connessione)
                     cmd2.Parameters.AddWithValue("@note", _txtDay_19.Text.Trim)
@@ -479,7 +478,7 @@ Partial Public Class Form1
                 End If
 
             Else
-                If _txtDay_19.Text <> "" Then
+                If _txtDay_19.Text.Trim <> "" Then
                     ' The literal must stay this box's own name, _txtDay_19.
                     Dim mSql2 As String = "INSERT INTO AXEND([giorno],[mese],[anno],[note],[casella])VALUES (?, ?, ?, ?, '_txtDay_19')"
                     Dim cmd2 As New OleDbCommand(mSql2, conn.connessione)
@@ -527,7 +526,7 @@ Partial Public Class Form1
 
             rdr.Read()
             If rdr.HasRows Then
-                If _txtDay_20.Text <> "" Then
+                If _txtDay_20.Text.Trim <> "" Then
                     Dim mSql2 As String = "UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?"
                     Dim cmd2 As New OleDbCommand(mSql2, conn.connessione)
                     cmd2.Parameters.AddWithValue("@note", _txtDay_20.Text.Trim)
@@ -547,7 +546,7 @@ Partial Public Class Form1
                 End If
 
             Else
-                If _txtDay_20.Text <> "" Then
+                If _txtDay_20.Text.Trim <> "" Then
                     ' The literal must stay this box's own name, _txtDay_20.
                     Dim mSql2 As String = "INSERT INTO AXEND([giorno],[mese],[anno],[note],[casella])VALUES (?, ?, ?, ?, '_txtDay_20')"
                     Dim cmd2 As New OleDbCommand(mSql2, conn.connessione)
@@ -595,7 +594,7 @@ Partial Public Class Form1
 
             rdr.Read()
             If rdr.HasRows Then
-                If _txtDay_21.Text <> "" Then
+                If _txtDay_21.Text.Trim <> "" Then
                     Dim mSql2 As String = "UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?"
                     Dim cmd2 As New OleDbCommand(mSql2, conn.connessione)
                     cmd2.Parameters.AddWithValue("@note", _txtDay_21.Text.Trim)
@@ -615,7 +614,7 @@ Partial Public Class Form1
                 End If
 
             Else
-                If _txtDay_21.Text <> "" Then
+                If _txtDay_21.Text.Trim <> "" Then
                     ' The literal must stay this box's own name, _txtDay_21.
                     Dim mSql2 As String = "INSERT INTO AXEND([giorno],[mese],[anno],[note],[casella])VALUES (?, ?, ?, ?, '_txtDay_21')"
                     Dim cmd2 As New OleDbCommand(mSql2, conn.connessione)

@@ -31,9 +31,9 @@ Partial Public Class Form1
             ' branch closes it afterwards.
             If rdr.HasRows Then
 
-                ' This test uses the untrimmed text. A box holding only spaces counts as filled,
-                ' so it is saved as an empty trimmed note instead of being deleted.
-                If _txtDay_22.Text <> "" Then
+                ' This test uses the trimmed text. A box holding only spaces counts as empty, so
+                ' the row is deleted.
+                If _txtDay_22.Text.Trim <> "" Then
                     ' The note is added first because it is the first placeholder, followed by
                     ' Giorno, mese, anno. Every row matching that day, month and year gets the new
                     ' note.
@@ -57,7 +57,7 @@ Partial Public Class Form1
                     rdr.Close()
                 End If
             Else
-                If _txtDay_22.Text <> "" Then
+                If _txtDay_22.Text.Trim <> "" Then
                     ' casella is written as the literal box name, not as a parameter, so each
                     ' handler carries its own name in this string. The four parameters follow the
                     ' column list order: giorno, mese, anno, note.
@@ -102,7 +102,7 @@ Partial Public Class Form1
 
             If rdr.HasRows Then
 
-                If _txtDay_23.Text <> "" Then
+                If _txtDay_23.Text.Trim <> "" Then
                     Dim cmd As OleDbCommand = New OleDbCommand("UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?", cn.connessione)
                     cmd.Parameters.AddWithValue("@note", _txtDay_23.Text.Trim)
                     cmd.Parameters.AddWithValue("@giorno", g24.Text.Trim)
@@ -121,7 +121,7 @@ Partial Public Class Form1
                     rdr.Close()
                 End If
             Else
-                If _txtDay_23.Text <> "" Then
+                If _txtDay_23.Text.Trim <> "" Then
                     Dim cmd As OleDbCommand = New OleDbCommand("INSERT INTO AXEND([giorno],[mese],[anno],[note],[casella])VALUES (?, ?, ?, ?, '_txtDay_23')", cn.connessione)
                     cmd.Parameters.AddWithValue("@giorno", g24.Text.Trim)
                     cmd.Parameters.AddWithValue("@mese", Label1.Text)
@@ -162,7 +162,7 @@ Partial Public Class Form1
 
             If rdr.HasRows Then
 
-                If _txtDay_24.Text <> "" Then
+                If _txtDay_24.Text.Trim <> "" Then
                     Dim cmd As OleDbCommand = New OleDbCommand("UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?", cn.connessione)
                     cmd.Parameters.AddWithValue("@note", _txtDay_24.Text.Trim)
                     cmd.Parameters.AddWithValue("@giorno", g25.Text.Trim)
@@ -181,7 +181,7 @@ Partial Public Class Form1
                     rdr.Close()
                 End If
             Else
-                If _txtDay_24.Text <> "" Then
+                If _txtDay_24.Text.Trim <> "" Then
                     Dim cmd As OleDbCommand = New OleDbCommand("INSERT INTO AXEND([giorno],[mese],[anno],[note],[casella])VALUES (?, ?, ?, ?, '_txtDay_24')", cn.connessione)
                     cmd.Parameters.AddWithValue("@giorno", g25.Text.Trim)
                     cmd.Parameters.AddWithValue("@mese", Label1.Text)
@@ -222,7 +222,7 @@ Partial Public Class Form1
 
             If rdr.HasRows Then
 
-                If _txtDay_25.Text <> "" Then
+                If _txtDay_25.Text.Trim <> "" Then
                     Dim cmd As OleDbCommand = New OleDbCommand("UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?", cn.connessione)
                     cmd.Parameters.AddWithValue("@note", _txtDay_25.Text.Trim)
                     cmd.Parameters.AddWithValue("@giorno", g26.Text.Trim)
@@ -241,7 +241,7 @@ Partial Public Class Form1
                     rdr.Close()
                 End If
             Else
-                If _txtDay_25.Text <> "" Then
+                If _txtDay_25.Text.Trim <> "" Then
                     Dim cmd As OleDbCommand = New OleDbCommand("INSERT INTO AXEND([giorno],[mese],[anno],[note],[casella])VALUES (?, ?, ?, ?, '_txtDay_25')", cn.connessione)
                     cmd.Parameters.AddWithValue("@giorno", g26.Text.Trim)
                     cmd.Parameters.AddWithValue("@mese", Label1.Text)
@@ -282,7 +282,7 @@ Partial Public Class Form1
 
             If rdr.HasRows Then
 
-                If _txtDay_26.Text <> "" Then
+                If _txtDay_26.Text.Trim <> "" Then
                     Dim cmd As OleDbCommand = New OleDbCommand("UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?", cn.connessione)
                     cmd.Parameters.AddWithValue("@note", _txtDay_26.Text.Trim)
                     cmd.Parameters.AddWithValue("@giorno", g27.Text.Trim)
@@ -301,7 +301,7 @@ Partial Public Class Form1
                     rdr.Close()
                 End If
             Else
-                If _txtDay_26.Text <> "" Then
+                If _txtDay_26.Text.Trim <> "" Then
                     Dim cmd As OleDbCommand = New OleDbCommand("INSERT INTO AXEND([giorno],[mese],[anno],[note],[casella])VALUES (?, ?, ?, ?, '_txtDay_26')", cn.connessione)
                     cmd.Parameters.AddWithValue("@giorno", g27.Text.Trim)
                     cmd.Parameters.AddWithValue("@mese", Label1.Text)
@@ -342,7 +342,7 @@ Partial Public Class Form1
 
             If rdr.HasRows Then
 
-                If _txtDay_27.Text <> "" Then
+                If _txtDay_27.Text.Trim <> "" Then
                     Dim cmd As OleDbCommand = New OleDbCommand("UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?", cn.connessione)
                     cmd.Parameters.AddWithValue("@note", _txtDay_27.Text.Trim)
                     cmd.Parameters.AddWithValue("@giorno", g28.Text.Trim)
@@ -361,7 +361,7 @@ Partial Public Class Form1
                     rdr.Close()
                 End If
             Else
-                If _txtDay_27.Text <> "" Then
+                If _txtDay_27.Text.Trim <> "" Then
                     Dim cmd As OleDbCommand = New OleDbCommand("INSERT INTO AXEND([giorno],[mese],[anno],[note],[casella])VALUES (?, ?, ?, ?, '_txtDay_27')", cn.connessione)
                     cmd.Parameters.AddWithValue("@giorno", g28.Text.Trim)
                     cmd.Parameters.AddWithValue("@mese", Label1.Text)
@@ -402,7 +402,7 @@ Partial Public Class Form1
 
             If rdr.HasRows Then
 
-                If _txtDay_28.Text <> "" Then
+                If _txtDay_28.Text.Trim <> "" Then
                     Dim cmd As OleDbCommand = New OleDbCommand("UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?", cn.connessione)
                     cmd.Parameters.AddWithValue("@note", _txtDay_28.Text.Trim)
                     cmd.Parameters.AddWithValue("@giorno", g29.Text.Trim)
@@ -421,7 +421,7 @@ Partial Public Class Form1
                     rdr.Close()
                 End If
             Else
-                If _txtDay_28.Text <> "" Then
+                If _txtDay_28.Text.Trim <> "" Then
                     Dim cmd As OleDbCommand = New OleDbCommand("INSERT INTO AXEND([giorno],[mese],[anno],[note],[casella])VALUES (?, ?, ?, ?, '_txtDay_28')", cn.connessione)
                     cmd.Parameters.AddWithValue("@giorno", g29.Text.Trim)
                     cmd.Parameters.AddWithValue("@mese", Label1.Text)
@@ -462,7 +462,7 @@ Partial Public Class Form1
 
             If rdr.HasRows Then
 
-                If _txtDay_29.Text <> "" Then
+                If _txtDay_29.Text.Trim <> "" Then
                     Dim cmd As OleDbCommand = New OleDbCommand("UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?", cn.connessione)
                     cmd.Parameters.AddWithValue("@note", _txtDay_29.Text.Trim)
                     cmd.Parameters.AddWithValue("@giorno", g30.Text.Trim)
@@ -481,7 +481,7 @@ Partial Public Class Form1
                     rdr.Close()
                 End If
             Else
-                If _txtDay_29.Text <> "" Then
+                If _txtDay_29.Text.Trim <> "" Then
                     Dim cmd As OleDbCommand = New OleDbCommand("INSERT INTO AXEND([giorno],[mese],[anno],[note],[casella])VALUES (?, ?, ?, ?, '_txtDay_29')", cn.connessione)
                     cmd.Parameters.AddWithValue("@giorno", g30.Text.Trim)
                     cmd.Parameters.AddWithValue("@mese", Label1.Text)
@@ -522,7 +522,7 @@ Partial Public Class Form1
 
             If rdr.HasRows Then
 
-                If _txtDay_30.Text <> "" Then
+                If _txtDay_30.Text.Trim <> "" Then
                     Dim cmd As OleDbCommand = New OleDbCommand("UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?", cn.connessione)
                     cmd.Parameters.AddWithValue("@note", _txtDay_30.Text.Trim)
                     cmd.Parameters.AddWithValue("@giorno", g31.Text.Trim)
@@ -541,7 +541,7 @@ Partial Public Class Form1
                     rdr.Close()
                 End If
             Else
-                If _txtDay_30.Text <> "" Then
+                If _txtDay_30.Text.Trim <> "" Then
                     Dim cmd As OleDbCommand = New OleDbCommand("INSERT INTO AXEND([giorno],[mese],[anno],[note],[casella])VALUES (?, ?, ?, ?, '_txtDay_30')", cn.connessione)
                     cmd.Parameters.AddWithValue("@giorno", g31.Text.Trim)
                     cmd.Parameters.AddWithValue("@mese", Label1.Text)

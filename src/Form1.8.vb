@@ -33,7 +33,7 @@ Partial Public Class Form1
             dr.Read()
             If dr.HasRows = True Then
                 'Update note on record is not empty
-                If Me._txtDay_31.Text <> "" Then
+                If Me._txtDay_31.Text.Trim <> "" Then
                     Dim sql1 As String
                     ' Every row with this day, month and year gets the new note, so duplicate rows
                     ' all end up with the same text. The casella column keeps its stored value.
@@ -67,7 +67,7 @@ Partial Public Class Form1
                 End If
             Else
                 'Insert a record into database when note on Form is not empty
-                If Me._txtDay_31.Text <> "" Then
+                If Me._txtDay_31.Text.Trim <> "" Then
                     Dim sql3 As String
                     ' casella records which box the note came from. It is written as a literal in
                     ' the SQL rather than as a parameter, and only on insert, so it must be kept
@@ -119,7 +119,7 @@ Partial Public Class Form1
             dr.Read()
             If dr.HasRows = True Then
                 'Update note on record is not empty
-                If Me._txtDay_32.Text <> "" Then
+                If Me._txtDay_32.Text.Trim <> "" Then
                     Dim sql1 As String
                     sql1 = "UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?"
                     Dim cm1 As OleDbCommand
@@ -146,7 +146,7 @@ Partial Public Class Form1
                 End If
             Else
                 'Insert a record into database when note on Form is not empty
-                If Me._txtDay_32.Text <> "" Then
+                If Me._txtDay_32.Text.Trim <> "" Then
                     Dim sql3 As String
                     ' The casella literal names this handler's own box, _txtDay_32.
                     sql3 = "INSERT INTO AXEND([giorno],[mese],[anno],[note],[casella])VALUES (?, ?, ?, ?, '_txtDay_32')"
@@ -189,7 +189,7 @@ Partial Public Class Form1
             dr.Read()
             If dr.HasRows = True Then
                 'Update note on record is not empty
-                If Me._txtDay_33.Text <> "" Then
+                If Me._txtDay_33.Text.Trim <> "" Then
                     Dim sql1 As String
                     sql1 = "UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?"
                     Dim cm1 As OleDbCommand
@@ -216,7 +216,7 @@ Partial Public Class Form1
                 End If
             Else
                 'Insert a record into database when note on Form is not empty
-                If Me._txtDay_33.Text <> "" Then
+                If Me._txtDay_33.Text.Trim <> "" Then
                     Dim sql3 As String
                     ' The casella literal names this handler's own box, _txtDay_33.
                     sql3 = "INSERT INTO AXEND([giorno],[mese],[anno],[note],[casella])VALUES (?, ?, ?, ?, '_txtDay_33')"
@@ -259,7 +259,7 @@ Partial Public Class Form1
             dr.Read()
             If dr.HasRows = True Then
                 'Update note on record is not empty
-                If Me._txtDay_34.Text <> "" Then
+                If Me._txtDay_34.Text.Trim <> "" Then
                     Dim sql1 As String
                     sql1 = "UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?"
                     Dim cm1 As OleDbCommand
@@ -286,7 +286,7 @@ Partial Public Class Form1
                 End If
             Else
                 'Insert a record into database when note on Form is not empty
-                If Me._txtDay_34.Text <> "" Then
+                If Me._txtDay_34.Text.Trim <> "" Then
                     Dim sql3 As String
                     ' The casella literal names this handler's own box, _txtDay_34.
                     sql3 = "INSERT INTO AXEND([giorno],[mese],[anno],[note],[casella])VALUES (?, ?, ?, ?, '_txtDay_34')"
@@ -329,7 +329,7 @@ Partial Public Class Form1
             dr.Read()
             If dr.HasRows = True Then
                 'Update note on record is not empty
-                If Me._txtDay_35.Text <> "" Then
+                If Me._txtDay_35.Text.Trim <> "" Then
                     Dim sql1 As String
                     sql1 = "UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?"
                     Dim cm1 As OleDbCommand
@@ -356,7 +356,7 @@ Partial Public Class Form1
                 End If
             Else
                 'Insert a record into database when note on Form is not empty
-                If Me._txtDay_35.Text <> "" Then
+                If Me._txtDay_35.Text.Trim <> "" Then
                     Dim sql3 As String
                     ' The casella literal names this handler's own box, _txtDay_35.
                     sql3 = "INSERT INTO AXEND([giorno],[mese],[anno],[note],[casella])VALUES (?, ?, ?, ?, '_txtDay_35')"
@@ -399,7 +399,7 @@ Partial Public Class Form1
             dr.Read()
             If dr.HasRows = True Then
                 'Update note on record is not empty
-                If Me._txtDay_36.Text <> "" Then
+                If Me._txtDay_36.Text.Trim <> "" Then
                     Dim sql1 As String
                     sql1 = "UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?"
                     Dim cm1 As OleDbCommand
@@ -426,7 +426,7 @@ Partial Public Class Form1
                 End If
             Else
                 'Insert a record into database when note on Form is not empty
-                If Me._txtDay_36.Text <> "" Then
+                If Me._txtDay_36.Text.Trim <> "" Then
                     Dim sql3 As String
                     ' The casella literal names this handler's own box, _txtDay_36.
                     sql3 = "INSERT INTO AXEND([giorno],[mese],[anno],[note],[casella])VALUES (?, ?, ?, ?, '_txtDay_36')"
@@ -469,7 +469,7 @@ Partial Public Class Form1
             dr.Read()
             If dr.HasRows = True Then
                 'Update note on record is not empty
-                If Me._txtDay_37.Text <> "" Then
+                If Me._txtDay_37.Text.Trim <> "" Then
                     Dim sql1 As String
                     sql1 = "UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?"
                     Dim cm1 As OleDbCommand
@@ -496,7 +496,7 @@ Partial Public Class Form1
                 End If
             Else
                 'Insert a record into database when note on Form is not empty
-                If Me._txtDay_37.Text <> "" Then
+                If Me._txtDay_37.Text.Trim <> "" Then
                     Dim sql3 As String
                     ' The casella literal names this handler's own box, _txtDay_37.
                     sql3 = "INSERT INTO AXEND([giorno],[mese],[anno],[note],[casella])VALUES (?, ?, ?, ?, '_txtDay_37')"
@@ -539,7 +539,7 @@ Partial Public Class Form1
             dr.Read()
             If dr.HasRows = True Then
                 'Update note on record is not empty
-                If Me._txtDay_38.Text <> "" Then
+                If Me._txtDay_38.Text.Trim <> "" Then
                     Dim sql1 As String
                     sql1 = "UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?"
                     Dim cm1 As OleDbCommand
@@ -566,7 +566,7 @@ Partial Public Class Form1
                 End If
             Else
                 'Insert a record into database when note on Form is not empty
-                If Me._txtDay_38.Text <> "" Then
+                If Me._txtDay_38.Text.Trim <> "" Then
                     Dim sql3 As String
                     ' The casella literal names this handler's own box, _txtDay_38.
                     sql3 = "INSERT INTO AXEND([giorno],[mese],[anno],[note],[casella])VALUES (?, ?, ?, ?, '_txtDay_38')"
@@ -609,7 +609,7 @@ Partial Public Class Form1
             dr.Read()
             If dr.HasRows = True Then
                 'Update note on record is not empty
-                If Me._txtDay_39.Text <> "" Then
+                If Me._txtDay_39.Text.Trim <> "" Then
                     Dim sql1 As String
                     sql1 = "UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?"
                     Dim cm1 As OleDbCommand
@@ -636,7 +636,7 @@ Partial Public Class Form1
                 End If
             Else
                 'Insert a record into database when note on Form is not empty
-                If Me._txtDay_39.Text <> "" Then
+                If Me._txtDay_39.Text.Trim <> "" Then
                     Dim sql3 As String
                     ' The casella literal names this handler's own box, _txtDay_39.
                     sql3 = "INSERT INTO AXEND([giorno],[mese],[anno],[note],[casella])VALUES (?, ?, ?, ?, '_txtDay_39')"

@@ -24,9 +24,9 @@ Partial Public Class Form1
             RSET.Read()
             ' HasRows tells whether any note exists for this day, whether or not Read found one.
             If RSET.HasRows = True Then
-                ' The test is on the untrimmed text but the trimmed text is stored. A box holding
-                ' only spaces therefore saves an empty note instead of deleting the row.
-                If _txtDay_40.Text <> "" Then
+                ' The test is on the trimmed text, as stored. A box holding only spaces therefore
+                ' deletes the row.
+                If _txtDay_40.Text.Trim <> "" Then
                     ' The update touches every row matching the day, month and year.
                     Dim sqlupdate As String = "UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?"
                     Dim MyCommand As OleDbCommand = New OleDbCommand(sqlupdate, CN.connessione)
@@ -50,7 +50,7 @@ Partial Public Class Form1
                 End If
             End If
             ' If no row exists and the box is empty, nothing is written.
-            If _txtDay_40.Text = "" Then
+            If _txtDay_40.Text.Trim = "" Then
                 RSET.Close()
                 Exit Try
             End If
@@ -92,7 +92,7 @@ Partial Public Class Form1
             RSET.Read()
 
             If RSET.HasRows = True Then
-                If _txtDay_41.Text <> "" Then
+                If _txtDay_41.Text.Trim <> "" Then
                     Dim sqlupdate As String = "UPDATE AXEND SET [note] = ? where [Giorno] = ? and mese = ? and anno = ?"
                     Dim MyCommand As OleDbCommand = New OleDbCommand(sqlupdate, CN.connessione)
                     MyCommand.Parameters.AddWithValue("@note", _txtDay_41.Text.Trim)
@@ -113,7 +113,7 @@ Partial Public Class Form1
                     Exit Try
                 End If
             End If
-            If _txtDay_41.Text = "" Then
+            If _txtDay_41.Text.Trim = "" Then
                 RSET.Close()
                 Exit Try
             End If

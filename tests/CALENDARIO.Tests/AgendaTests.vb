@@ -46,14 +46,13 @@ Public Class AgendaTests
     End Sub
 
     <Fact>
-    Public Sub Year_spinner_sets_the_year_box_and_on_click_the_label_and_grid()
+    Public Sub Year_spinner_sets_the_year_box_and_label_and_on_click_redraws_the_grid()
         Using f As CALENDARIO.Form1 = ShowAgenda()
             Dim year As Integer = Date.Now.Year + 1
             f.NumericUpDown1.Value = year
             Assert.Equal(CStr(year), f.TextBox2.Text)
-            Assert.Equal(CStr(Date.Now.Year), f.Label2.Text)
-            Raise(f.NumericUpDown1, "OnClick")
             Assert.Equal(CStr(year), f.Label2.Text)
+            Raise(f.NumericUpDown1, "OnClick")
             AssertMonth(f, Date.Now.Month, year)
         End Using
     End Sub

@@ -48,7 +48,7 @@ Friend Module Helpers
     End Function
 
     ''' <summary>Checks the whole grid against the calendar: Sunday-first columns, two-digit day
-    ''' numbers, "-" and a disabled box outside the month, yellow on today's day number.</summary>
+    ''' numbers, "-" and a disabled box outside the month, yellow on today alone.</summary>
     Sub AssertMonth(f As Form, month As Integer, year As Integer)
         Dim first As Integer = Weekday(New Date(year, month, 1)) - 1
         Dim days As Integer = Date.DaysInMonth(year, month)
@@ -57,7 +57,8 @@ Friend Module Helpers
             Dim expected As String = If(day >= 1 AndAlso day <= days, day.ToString("00"), "-")
             Assert.Equal(expected, DayLabel(f, cell).Text)
             Assert.Equal(expected <> "-", DayBox(f, cell).Enabled)
-            Assert.Equal(If(expected = Date.Now.Day.ToString("00"), Color.Yellow, Color.White), DayBox(f, cell).BackColor)
+            Dim today As Boolean = day = Date.Now.Day AndAlso month = Date.Now.Month AndAlso year = Date.Now.Year
+            Assert.Equal(If(today, Color.Yellow, Color.White), DayBox(f, cell).BackColor)
         Next
     End Sub
 
@@ -70,6 +71,38 @@ Friend Module Helpers
         Assert.Equal(MonthNames(month - 1), f.ComboBox1.Text)
         AssertMonth(f, month, year)
     End Sub
+
+    ''' <summary>Runs one statement on the database, its "?" marks bound in order.</summary>
+    Sub Execute(database As String, sql As String, ParamArray values() As Object)
+        Using connection As New SqliteConnection("Data Source=" & database.Replace("\", "/"))
+            connection.Open()
+            Using command As New SqliteCommand(sql, connection)
+                For Each value As Object In values
+                    command.Parameters.Add(New SqliteParameter With {.Value = value})
+                Next
+                command.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
+    ''' <summary>Runs an action and counts the message boxes it opens, closing each one: under
+    ''' Xvfb a message box would otherwise wait for ever.</summary>
+    Function MessageBoxesDuring(action As Action) As Integer
+        Dim count As Integer = 0
+        Using timer As New Timer With {.Interval = 100}
+            AddHandler timer.Tick, Sub()
+                                       For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                           If Not TypeOf open Is CALENDARIO.Form1 AndAlso Not TypeOf open Is CALENDARIO.MDIParent1 Then
+                                               count += 1
+                                               open.Close()
+                                           End If
+                                       Next
+                                   End Sub
+            timer.Start()
+            action()
+        End Using
+        Return count
+    End Function
 
     ''' <summary>Every row of AXEND as giorno|mese|anno|note|casella.</summary>
     Function Rows(database As String) As List(Of String)

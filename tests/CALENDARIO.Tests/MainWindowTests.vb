@@ -57,5 +57,8 @@ Public Class MainWindowTests
         Assert.Equal(2, Application.OpenForms.Count)
         CType(GetType(CALENDARIO.MDIParent1).GetProperty(item, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).GetValue(main), ToolStripItem).PerformClick()
         Assert.Empty(Application.OpenForms)
+        ' Takes the quit message that Exit posts, as the program's own loop does, so that it does
+        ' not end a later test's message box unseen.
+        Application.DoEvents()
     End Sub
 End Class

@@ -23,6 +23,20 @@ Public Class NotesTests
     End Sub
 
     <Fact>
+    Public Sub A_stored_note_left_empty_shows_an_empty_box_without_a_message_and_the_later_notes_still_show()
+        Dim database As String = FreshDatabase()
+        Dim month As String = Date.Now.ToString("MMMM").ToUpper()
+        Dim year As String = CStr(Date.Now.Year)
+        Execute(database, "INSERT INTO AXEND VALUES ('01', ?, ?, NULL, '')", month, year)
+        Execute(database, "INSERT INTO AXEND VALUES ('02', ?, ?, 'nota 2', '')", month, year)
+        Using f As New CALENDARIO.Form1
+            Assert.Equal(0, MessageBoxesDuring(AddressOf f.Show))
+            Assert.Equal("", DayBox(f, CellOf(f, 1)).Text)
+            Assert.Equal("nota 2", DayBox(f, CellOf(f, 2)).Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Each_saved_note_shows_again_in_its_own_day_when_the_month_is_drawn_again()
         Using f As CALENDARIO.Form1 = ShowAgenda()
             Dim days As Integer = Date.DaysInMonth(Date.Now.Year, Date.Now.Month)
