@@ -13,24 +13,17 @@ Partial Public Class Form1
     ''' are read from TextBox1 and TextBox2. Both parameters are overwritten before use, so the
     ''' values a caller passes have no effect.
     ''' </summary>
-    Private Function CheckDates(ByVal strCurrentMonth As Integer, ByVal strCurrentYear As Integer) As Date
+    Private Sub CheckDates(ByVal intCurrentMonth As Integer, ByVal intCurrentYear As Integer)
 
         Dim intDateCount As Integer = 0
-        Dim strTest As String = ""
-        Dim strTest1 As String = ""
-        Dim strTestDay As Integer = 0
-        Dim strReturn As String = ""
-        Dim strReturn1 As String = ""
-        Dim i As Integer = 0
         Dim j As Integer = 0
-        Dim Sabato As Boolean = True
-        Dim domset As String = ""
+        Dim dayNotPlaced As Boolean = True
+        Dim weekdayAbbreviation As String = ""
         Dim strsql As String
         Dim dayOfMonth As String
-        Dim domenica As Date
-        Dim mese As String
+        Dim dateToPlace As Date
+        Dim todayOfMonth As String
         Dim giorno As Date
-        Dim zeug As String
 
         ' The placement below treats any label whose trimmed text is empty as a free cell. Every
         ' gNN label must therefore be empty before the first day is placed. A number or "-" left
@@ -41,24 +34,24 @@ Partial Public Class Form1
         giorno = Date.Now
         ' This is today's day number as two digits: on the 5th, Format gives "05/..." and Mid
         ' keeps "05". Only the day is kept, so it is cleared below for any other month or year.
-        mese = Format(giorno, "dd/MM/yyyy")
-        mese = Trim(Mid(mese, 1, 2))
+        todayOfMonth = Format(giorno, "dd/MM/yyyy")
+        todayOfMonth = Trim(Mid(todayOfMonth, 1, 2))
       
         ' CInt throws on empty or non-numeric text in either box. A month outside 1–12 or a year
         ' outside 1–9999 makes Date.DaysInMonth on the next line throw. Both failures happen before
         ' the connection is opened.
-        strCurrentMonth = CInt(TextBox1.Text)
-        strCurrentYear = CInt(TextBox2.Text)
-        If strCurrentMonth <> Month(giorno) Or strCurrentYear <> Year(giorno) Then mese = ""
+        intCurrentMonth = CInt(TextBox1.Text)
+        intCurrentYear = CInt(TextBox2.Text)
+        If intCurrentMonth <> Month(giorno) Or intCurrentYear <> Year(giorno) Then todayOfMonth = ""
         '-------------------------
-        intDateCount = Date.DaysInMonth(strCurrentYear, strCurrentMonth)
+        intDateCount = Date.DaysInMonth(intCurrentYear, intCurrentMonth)
         ' The same connection serves every day's query. Each reader is closed before the next
         ' command runs on it.
         conn.Apri()
         ' This builds the first of the month from text, for example "#1/3/yyyy#" for March. The
         ' day part is always 1, and the loop relies on it: each pass reads the weekday and the day
         ' number from this date, then moves it forward one day.
-        domenica = CDate("#" & "1" & "/" & strCurrentMonth & "/" & strCurrentYear & "#")
+        dateToPlace = CDate("#" & "1" & "/" & intCurrentMonth & "/" & intCurrentYear & "#")
         '-------------------------
 
 
@@ -68,30 +61,29 @@ Partial Public Class Form1
             ' recognise the Italian abbreviations dom, lun, mar, mer, gio, ven and sab. Under a
             ' culture that produces other names, no branch matches and no day is placed, so the
             ' closing sweep turns g29–g42 into "-" and leaves g01–g28 empty.
-            domset = Format(domenica, "ddd")
-            zeug = domenica
+            weekdayAbbreviation = Format(dateToPlace, "ddd")
             ' Mid on a Date first converts it to text with the current culture's short date
             ' format. With a day-first, two-digit format such as "01/03/yyyy", this yields "01".
             ' The leading zero stays, so the label shows "01", the lookup sends "01", and the
             ' today check compares "01". Under a format such as "1/3/yyyy", the result would be
             ' "1/".
-            dayOfMonth = Trim(Mid(domenica, 1, 2))
+            dayOfMonth = Trim(Mid(dateToPlace, 1, 2))
             ' Each branch serves one column and tries its six cells from top to bottom. For dom
             ' these are g01, g08, g15, g22, g29 and g36. The day goes into the first cell whose
             ' trimmed text is empty.
-            If domset = "dom" Then
+            If weekdayAbbreviation = "dom" Then
 
-                ' Sabato limits each pass to one placed cell. Once the day is written, Sabato
+                ' dayNotPlaced limits each pass to one placed cell. Once the day is written, it
                 ' becomes False, so the other checks in this column skip. It is set back to True
                 ' only at the end of the pass. Without it, one day would be written into every
                 ' empty cell of its column.
-                If g01.Text.Trim = "" And Sabato = True Then
+                If g01.Text.Trim = "" And dayNotPlaced = True Then
                     g01.Text = dayOfMonth
-                    Sabato = False
+                    dayNotPlaced = False
                     ' Both sides are two-digit texts, for example "05" = "05". The match only
                     ' works when the culture's short date starts with a two-digit day, the same
-                    ' shape Format gives to mese.
-                    If dayOfMonth = mese Then
+                    ' shape Format gives to todayOfMonth.
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_0.BackColor = Color.Yellow
                     End If
                     Try
@@ -131,10 +123,10 @@ Partial Public Class Form1
                 End If
                 ' A lower row only gets a day once every cell above it in the column holds a
                 ' number or "-". A Sunday lands in g08 only after g01 has been taken.
-                If g08.Text.Trim = "" And Sabato = True Then
+                If g08.Text.Trim = "" And dayNotPlaced = True Then
                     g08.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_7.BackColor = Color.Yellow
                     End If
                     Try
@@ -156,10 +148,10 @@ Partial Public Class Form1
                         MessageBox.Show(ex.Message)
                     End Try
                 End If
-                If g15.Text.Trim = "" And Sabato = True Then
+                If g15.Text.Trim = "" And dayNotPlaced = True Then
                     g15.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_14.BackColor = Color.Yellow
                     End If
                     Try
@@ -181,10 +173,10 @@ Partial Public Class Form1
                         MessageBox.Show(ex.Message)
                     End Try
                 End If
-                If g22.Text.Trim = "" And Sabato = True Then
+                If g22.Text.Trim = "" And dayNotPlaced = True Then
                     g22.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_21.BackColor = Color.Yellow
                     End If
                     Try
@@ -206,10 +198,10 @@ Partial Public Class Form1
                         MessageBox.Show(ex.Message)
                     End Try
                 End If
-                If g29.Text.Trim = "" And Sabato = True Then
+                If g29.Text.Trim = "" And dayNotPlaced = True Then
                     g29.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_28.BackColor = Color.Yellow
                     End If
                     Try
@@ -234,10 +226,10 @@ Partial Public Class Form1
                 ' The sixth row is reached only when day 1 falls late in the week and the month is
                 ' long. If day 1 is Saturday, the Sundays fall on days 2, 9, 16, 23 and 30, and
                 ' day 30 lands here in g36.
-                If g36.Text.Trim = "" And Sabato = True Then
+                If g36.Text.Trim = "" And dayNotPlaced = True Then
                     g36.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_35.BackColor = Color.Yellow
                     End If
                     Try
@@ -260,14 +252,14 @@ Partial Public Class Form1
                     End Try
                 End If
 
-            ElseIf domset = "lun" Then
+            ElseIf weekdayAbbreviation = "lun" Then
 
                 ' The lun column is g02, g09, g16, g23, g30 and g37. Day 1 on a Monday leaves only
                 ' g01 to be marked "-".
-                If g02.Text.Trim = "" And Sabato = True Then
+                If g02.Text.Trim = "" And dayNotPlaced = True Then
                     g02.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_1.BackColor = Color.Yellow
                     End If
                     Try
@@ -301,10 +293,10 @@ Partial Public Class Form1
                         _txtDay_0.Enabled = False
                     End If
                 End If
-                If g09.Text.Trim = "" And Sabato = True Then
+                If g09.Text.Trim = "" And dayNotPlaced = True Then
                     g09.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_8.BackColor = Color.Yellow
                     End If
                     Try
@@ -326,10 +318,10 @@ Partial Public Class Form1
                         MessageBox.Show(ex.Message)
                     End Try
                 End If
-                If g16.Text.Trim = "" And Sabato = True Then
+                If g16.Text.Trim = "" And dayNotPlaced = True Then
                     g16.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_15.BackColor = Color.Yellow
                     End If
                     Try
@@ -351,10 +343,10 @@ Partial Public Class Form1
                         MessageBox.Show(ex.Message)
                     End Try
                 End If
-                If g23.Text.Trim = "" And Sabato = True Then
+                If g23.Text.Trim = "" And dayNotPlaced = True Then
                     g23.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_22.BackColor = Color.Yellow
                     End If
                     Try
@@ -376,10 +368,10 @@ Partial Public Class Form1
                         MessageBox.Show(ex.Message)
                     End Try
                 End If
-                If g30.Text.Trim = "" And Sabato = True Then
+                If g30.Text.Trim = "" And dayNotPlaced = True Then
                     g30.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_29.BackColor = Color.Yellow
                     End If
                     Try
@@ -401,10 +393,10 @@ Partial Public Class Form1
                         MessageBox.Show(ex.Message)
                     End Try
                 End If
-                If g37.Text.Trim = "" And Sabato = True Then
+                If g37.Text.Trim = "" And dayNotPlaced = True Then
                     g37.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_36.BackColor = Color.Yellow
                     End If
                     Try
@@ -427,12 +419,12 @@ Partial Public Class Form1
                     End Try
                 End If
 
-            ElseIf domset = "mar" Then
+            ElseIf weekdayAbbreviation = "mar" Then
 
-                If g03.Text.Trim = "" And Sabato = True Then
+                If g03.Text.Trim = "" And dayNotPlaced = True Then
                     g03.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_2.BackColor = Color.Yellow
                     End If
                     Try
@@ -465,10 +457,10 @@ Partial Public Class Form1
                         _txtDay_0.Enabled = False
                     End If
                 End If
-                If g10.Text.Trim = "" And Sabato = True Then
+                If g10.Text.Trim = "" And dayNotPlaced = True Then
                     g10.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_9.BackColor = Color.Yellow
                     End If
                     Try
@@ -490,10 +482,10 @@ Partial Public Class Form1
                         MessageBox.Show(ex.Message)
                     End Try
                 End If
-                If g17.Text.Trim = "" And Sabato = True Then
+                If g17.Text.Trim = "" And dayNotPlaced = True Then
                     g17.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_16.BackColor = Color.Yellow
                     End If
                     Try
@@ -515,10 +507,10 @@ Partial Public Class Form1
                         MessageBox.Show(ex.Message)
                     End Try
                 End If
-                If g24.Text.Trim = "" And Sabato = True Then
+                If g24.Text.Trim = "" And dayNotPlaced = True Then
                     g24.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_23.BackColor = Color.Yellow
                     End If
                     Try
@@ -540,10 +532,10 @@ Partial Public Class Form1
                         MessageBox.Show(ex.Message)
                     End Try
                 End If
-                If g31.Text.Trim = "" And Sabato = True Then
+                If g31.Text.Trim = "" And dayNotPlaced = True Then
                     g31.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_30.BackColor = Color.Yellow
                     End If
                     Try
@@ -565,10 +557,10 @@ Partial Public Class Form1
                         MessageBox.Show(ex.Message)
                     End Try
                 End If
-                If g38.Text.Trim = "" And Sabato = True Then
+                If g38.Text.Trim = "" And dayNotPlaced = True Then
                     g38.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_37.BackColor = Color.Yellow
                     End If
                     Try
@@ -591,12 +583,12 @@ Partial Public Class Form1
                     End Try
                 End If
 
-            ElseIf domset = "mer" Then
+            ElseIf weekdayAbbreviation = "mer" Then
 
-                If g04.Text.Trim = "" And Sabato = True Then
+                If g04.Text.Trim = "" And dayNotPlaced = True Then
                     g04.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_3.BackColor = Color.Yellow
                     End If
                     Try
@@ -633,10 +625,10 @@ Partial Public Class Form1
                         _txtDay_0.Enabled = False
                     End If
                 End If
-                If g11.Text.Trim = "" And Sabato = True Then
+                If g11.Text.Trim = "" And dayNotPlaced = True Then
                     g11.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_10.BackColor = Color.Yellow
                     End If
                     Try
@@ -658,10 +650,10 @@ Partial Public Class Form1
                         MessageBox.Show(ex.Message)
                     End Try
                 End If
-                If g18.Text.Trim = "" And Sabato = True Then
+                If g18.Text.Trim = "" And dayNotPlaced = True Then
                     g18.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_17.BackColor = Color.Yellow
                     End If
                     Try
@@ -683,10 +675,10 @@ Partial Public Class Form1
                         MessageBox.Show(ex.Message)
                     End Try
                 End If
-                If g25.Text.Trim = "" And Sabato = True Then
+                If g25.Text.Trim = "" And dayNotPlaced = True Then
                     g25.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_24.BackColor = Color.Yellow
                     End If
                     Try
@@ -708,10 +700,10 @@ Partial Public Class Form1
                         MessageBox.Show(ex.Message)
                     End Try
                 End If
-                If g32.Text.Trim = "" And Sabato = True Then
+                If g32.Text.Trim = "" And dayNotPlaced = True Then
                     g32.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_31.BackColor = Color.Yellow
                     End If
                     Try
@@ -733,10 +725,10 @@ Partial Public Class Form1
                         MessageBox.Show(ex.Message)
                     End Try
                 End If
-                If g39.Text.Trim = "" And Sabato = True Then
+                If g39.Text.Trim = "" And dayNotPlaced = True Then
                     g39.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_38.BackColor = Color.Yellow
                     End If
                     Try
@@ -759,12 +751,12 @@ Partial Public Class Form1
                     End Try
                 End If
 
-            ElseIf domset = "gio" Then
+            ElseIf weekdayAbbreviation = "gio" Then
 
-                If g05.Text.Trim = "" And Sabato = True Then
+                If g05.Text.Trim = "" And dayNotPlaced = True Then
                     g05.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_4.BackColor = Color.Yellow
                     End If
                     Try
@@ -807,10 +799,10 @@ Partial Public Class Form1
                         _txtDay_0.Enabled = False
                     End If
                 End If
-                If g12.Text.Trim = "" And Sabato = True Then
+                If g12.Text.Trim = "" And dayNotPlaced = True Then
                     g12.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_11.BackColor = Color.Yellow
                     End If
                     Try
@@ -832,10 +824,10 @@ Partial Public Class Form1
                         MessageBox.Show(ex.Message)
                     End Try
                 End If
-                If g19.Text.Trim = "" And Sabato = True Then
+                If g19.Text.Trim = "" And dayNotPlaced = True Then
                     g19.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_18.BackColor = Color.Yellow
                     End If
                     Try
@@ -857,10 +849,10 @@ Partial Public Class Form1
                         MessageBox.Show(ex.Message)
                     End Try
                 End If
-                If g26.Text.Trim = "" And Sabato = True Then
+                If g26.Text.Trim = "" And dayNotPlaced = True Then
                     g26.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_25.BackColor = Color.Yellow
                     End If
                     Try
@@ -882,10 +874,10 @@ Partial Public Class Form1
                         MessageBox.Show(ex.Message)
                     End Try
                 End If
-                If g33.Text.Trim = "" And Sabato = True Then
+                If g33.Text.Trim = "" And dayNotPlaced = True Then
                     g33.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_32.BackColor = Color.Yellow
                     End If
                     Try
@@ -907,10 +899,10 @@ Partial Public Class Form1
                         MessageBox.Show(ex.Message)
                     End Try
                 End If
-                If g40.Text.Trim = "" And Sabato = True Then
+                If g40.Text.Trim = "" And dayNotPlaced = True Then
                     g40.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_39.BackColor = Color.Yellow
                     End If
                     Try
@@ -933,12 +925,12 @@ Partial Public Class Form1
                     End Try
                 End If
 
-            ElseIf domset = "ven" Then
+            ElseIf weekdayAbbreviation = "ven" Then
 
-                If g06.Text.Trim = "" And Sabato = True Then
+                If g06.Text.Trim = "" And dayNotPlaced = True Then
                     g06.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_5.BackColor = Color.Yellow
                     End If
                     Try
@@ -984,10 +976,10 @@ Partial Public Class Form1
                         _txtDay_0.Enabled = False
                     End If
                 End If
-                If g13.Text.Trim = "" And Sabato = True Then
+                If g13.Text.Trim = "" And dayNotPlaced = True Then
                     g13.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_12.BackColor = Color.Yellow
                     End If
                     Try
@@ -1009,10 +1001,10 @@ Partial Public Class Form1
                         MessageBox.Show(ex.Message)
                     End Try
                 End If
-                If g20.Text.Trim = "" And Sabato = True Then
+                If g20.Text.Trim = "" And dayNotPlaced = True Then
                     g20.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_19.BackColor = Color.Yellow
                     End If
                     Try
@@ -1034,10 +1026,10 @@ Partial Public Class Form1
                         MessageBox.Show(ex.Message)
                     End Try
                 End If
-                If g27.Text.Trim = "" And Sabato = True Then
+                If g27.Text.Trim = "" And dayNotPlaced = True Then
                     g27.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_26.BackColor = Color.Yellow
                     End If
                     Try
@@ -1059,10 +1051,10 @@ Partial Public Class Form1
                         MessageBox.Show(ex.Message)
                     End Try
                 End If
-                If g34.Text.Trim = "" And Sabato = True Then
+                If g34.Text.Trim = "" And dayNotPlaced = True Then
                     g34.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_33.BackColor = Color.Yellow
                     End If
                     Try
@@ -1084,10 +1076,10 @@ Partial Public Class Form1
                         MessageBox.Show(ex.Message)
                     End Try
                 End If
-                If g41.Text.Trim = "" And Sabato = True Then
+                If g41.Text.Trim = "" And dayNotPlaced = True Then
                     g41.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_40.BackColor = Color.Yellow
                     End If
                     Try
@@ -1110,12 +1102,12 @@ Partial Public Class Form1
                     End Try
                 End If
 
-            ElseIf domset = "sab" Then
+            ElseIf weekdayAbbreviation = "sab" Then
 
-                If g07.Text.Trim = "" And Sabato = True Then
+                If g07.Text.Trim = "" And dayNotPlaced = True Then
                     g07.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_6.BackColor = Color.Yellow
                     End If
                     Try
@@ -1166,10 +1158,10 @@ Partial Public Class Form1
                 ' From the second row on, the Saturday cells g14, g21, g28, g35 and g42 take the
                 ' remaining Saturdays in order. g42 is never reached, because the last Saturday of
                 ' any month sits at g35 at most.
-                If g14.Text.Trim = "" And Sabato = True Then
+                If g14.Text.Trim = "" And dayNotPlaced = True Then
                     g14.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_13.BackColor = Color.Yellow
                     End If
                     Try
@@ -1191,10 +1183,10 @@ Partial Public Class Form1
                         MessageBox.Show(ex.Message)
                     End Try
                 End If
-                If g21.Text.Trim = "" And Sabato = True Then
+                If g21.Text.Trim = "" And dayNotPlaced = True Then
                     g21.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_20.BackColor = Color.Yellow
                     End If
                     Try
@@ -1216,10 +1208,10 @@ Partial Public Class Form1
                         MessageBox.Show(ex.Message)
                     End Try
                 End If
-                If g28.Text.Trim = "" And Sabato = True Then
+                If g28.Text.Trim = "" And dayNotPlaced = True Then
                     g28.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_27.BackColor = Color.Yellow
                     End If
                     Try
@@ -1241,10 +1233,10 @@ Partial Public Class Form1
                         MessageBox.Show(ex.Message)
                     End Try
                 End If
-                If g35.Text.Trim = "" And Sabato = True Then
+                If g35.Text.Trim = "" And dayNotPlaced = True Then
                     g35.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_34.BackColor = Color.Yellow
                     End If
                     Try
@@ -1266,10 +1258,10 @@ Partial Public Class Form1
                         MessageBox.Show(ex.Message)
                     End Try
                 End If
-                If g42.Text.Trim = "" And Sabato = True Then
+                If g42.Text.Trim = "" And dayNotPlaced = True Then
                     g42.Text = dayOfMonth
-                    Sabato = False
-                    If dayOfMonth = mese Then
+                    dayNotPlaced = False
+                    If dayOfMonth = todayOfMonth Then
                         _txtDay_41.BackColor = Color.Yellow
                     End If
                     Try
@@ -1296,10 +1288,10 @@ Partial Public Class Form1
             ' The next pass takes both its weekday and its day text from this date. Advancing by
             ' one day keeps the placement in calendar order, which the leading "-" markers depend
             ' on.
-            domenica = domenica.AddDays(1)
+            dateToPlace = dateToPlace.AddDays(1)
             ' This is reset so that the next day can be placed. Leaving it False would stop every
             ' later day from being written.
-            Sabato = True
+            dayNotPlaced = True
         Next j
 
 
@@ -1381,6 +1373,6 @@ Partial Public Class Form1
 
         ' The connection is closed once, after the closing sweep. No query runs after this point.
         conn.Chiudi()
-    End Function
+    End Sub
 
 End Class
