@@ -7,7 +7,7 @@ Partial Class Form1
         Me.HeaderPanel = New System.Windows.Forms.Panel
         Me.bkBtn = New System.Windows.Forms.Button
         Me.nxtBtn = New System.Windows.Forms.Button
-        Me.HeaderLable = New System.Windows.Forms.Label
+        Me.HeaderLabel = New System.Windows.Forms.Label
         Me.Label1 = New System.Windows.Forms.Label
         Me.Label2 = New System.Windows.Forms.Label
         Me.Panel1 = New System.Windows.Forms.Panel
@@ -200,7 +200,7 @@ Partial Class Form1
         'HeaderPanel
         '
         Me.HeaderPanel.Controls.Add(Me.bkBtn)
-        Me.HeaderPanel.Controls.Add(Me.HeaderLable)
+        Me.HeaderPanel.Controls.Add(Me.HeaderLabel)
         Me.HeaderPanel.Controls.Add(Me.Label1)
         Me.HeaderPanel.Controls.Add(Me.Label2)
         Me.HeaderPanel.Controls.Add(Me.nxtBtn)
@@ -215,11 +215,11 @@ Partial Class Form1
         Me.bkBtn.Size = New System.Drawing.Size(40, 30)
         Me.bkBtn.Text = "<"
         '
-        'HeaderLable
+        'HeaderLabel
         '
-        Me.HeaderLable.Location = New System.Drawing.Point(55, 12)
-        Me.HeaderLable.Name = "HeaderLable"
-        Me.HeaderLable.Size = New System.Drawing.Size(100, 20)
+        Me.HeaderLabel.Location = New System.Drawing.Point(55, 12)
+        Me.HeaderLabel.Name = "HeaderLabel"
+        Me.HeaderLabel.Size = New System.Drawing.Size(100, 20)
         '
         'Label1
         '
@@ -1399,7 +1399,7 @@ Partial Class Form1
     Public WithEvents g39 As System.Windows.Forms.Label
     Public WithEvents _txtDay_37 As System.Windows.Forms.TextBox
     Public WithEvents _txtDay_35 As System.Windows.Forms.TextBox
-    Friend WithEvents HeaderLable As System.Windows.Forms.Label
+    Friend WithEvents HeaderLabel As System.Windows.Forms.Label
     Friend WithEvents Panel2 As System.Windows.Forms.Panel
     Public WithEvents g36 As System.Windows.Forms.Label
     Friend WithEvents HeaderPanel As System.Windows.Forms.Panel

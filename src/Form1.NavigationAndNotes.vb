@@ -44,51 +44,51 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
-        Dim sdRiga As String
+        Dim selectedMonth As String
         ' SelectedItem is Nothing when no entry is selected. Trim turns that into "", and the Case
         ' Else path runs.
-        sdRiga = ComboBox1.SelectedItem
-        sdRiga = Trim(sdRiga)
+        selectedMonth = ComboBox1.SelectedItem
+        selectedMonth = Trim(selectedMonth)
 
         ' These cases must match the names added in ComboBox1_GotFocus exactly, including case.
         ' The month number is the name's position in that list, so Marzo gives 3.
-        Select Case sdRiga
+        Select Case selectedMonth
             Case "Gennaio"
                 TextBox1.Text = 1
-                Label1.Text = UCase(sdRiga)
+                Label1.Text = UCase(selectedMonth)
             Case "Febbraio"
                 TextBox1.Text = 2
-                Label1.Text = UCase(sdRiga)
+                Label1.Text = UCase(selectedMonth)
             Case "Marzo"
                 TextBox1.Text = 3
-                Label1.Text = UCase(sdRiga)
+                Label1.Text = UCase(selectedMonth)
             Case "Aprile"
                 TextBox1.Text = 4
-                Label1.Text = UCase(sdRiga)
+                Label1.Text = UCase(selectedMonth)
             Case "Maggio"
                 TextBox1.Text = 5
-                Label1.Text = UCase(sdRiga)
+                Label1.Text = UCase(selectedMonth)
             Case "Giugno"
                 TextBox1.Text = 6
-                Label1.Text = UCase(sdRiga)
+                Label1.Text = UCase(selectedMonth)
             Case "Luglio"
                 TextBox1.Text = 7
-                Label1.Text = UCase(sdRiga)
+                Label1.Text = UCase(selectedMonth)
             Case "Agosto"
                 TextBox1.Text = 8
-                Label1.Text = UCase(sdRiga)
+                Label1.Text = UCase(selectedMonth)
             Case "Settembre"
                 TextBox1.Text = 9
-                Label1.Text = UCase(sdRiga)
+                Label1.Text = UCase(selectedMonth)
             Case "Ottobre"
                 TextBox1.Text = 10
-                Label1.Text = UCase(sdRiga)
+                Label1.Text = UCase(selectedMonth)
             Case "Novembre"
                 TextBox1.Text = 11
-                Label1.Text = UCase(sdRiga)
+                Label1.Text = UCase(selectedMonth)
             Case "Dicembre"
                 TextBox1.Text = 12
-                Label1.Text = UCase(sdRiga)
+                Label1.Text = UCase(selectedMonth)
             Case Else
                 ' Any text not in the list ends up here. CheckDates below still runs with whatever
                 ' TextBox1 already holds.
@@ -291,7 +291,7 @@ Partial Public Class Form1
         Label2.Text = NumericUpDown1.Value
     End Sub
 
-    Private Sub HeaderLable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HeaderLable.Click
+    Private Sub HeaderLable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HeaderLabel.Click
 
     End Sub
 

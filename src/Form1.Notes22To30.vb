@@ -16,12 +16,12 @@ Partial Public Class Form1
         Try
             ' OleDb binds ? placeholders by position, not by name. The @ names are only labels, so
             ' the AddWithValue calls must follow the order of the placeholders in the SQL.
-            Dim cls As New OleDbCommand("select * from AXEND where Giorno = ? and mese = ? and anno = ?", cn.connessione)
+            Dim lookup As New OleDbCommand("select * from AXEND where Giorno = ? and mese = ? and anno = ?", cn.connessione)
             ' The day is trimmed, while month and year go in exactly as the label text reads.
-            cls.Parameters.AddWithValue("@giorno", g23.Text.Trim)
-            cls.Parameters.AddWithValue("@mese", Label1.Text)
-            cls.Parameters.AddWithValue("@anno", Label2.Text)
-            Dim rdr As OleDbDataReader = cls.ExecuteReader
+            lookup.Parameters.AddWithValue("@giorno", g23.Text.Trim)
+            lookup.Parameters.AddWithValue("@mese", Label1.Text)
+            lookup.Parameters.AddWithValue("@anno", Label2.Text)
+            Dim rdr As OleDbDataReader = lookup.ExecuteReader
             Dim qry As Integer
             ' HasRows tells whether the lookup matched any row. The values in the matched row are
             ' never used.
@@ -92,11 +92,11 @@ Partial Public Class Form1
         cn.Apri()
 
         Try
-            Dim cls As New OleDbCommand("select * from AXEND where Giorno = ? and mese = ? and anno = ?", cn.connessione)
-            cls.Parameters.AddWithValue("@giorno", g24.Text.Trim)
-            cls.Parameters.AddWithValue("@mese", Label1.Text)
-            cls.Parameters.AddWithValue("@anno", Label2.Text)
-            Dim rdr As OleDbDataReader = cls.ExecuteReader
+            Dim lookup As New OleDbCommand("select * from AXEND where Giorno = ? and mese = ? and anno = ?", cn.connessione)
+            lookup.Parameters.AddWithValue("@giorno", g24.Text.Trim)
+            lookup.Parameters.AddWithValue("@mese", Label1.Text)
+            lookup.Parameters.AddWithValue("@anno", Label2.Text)
+            Dim rdr As OleDbDataReader = lookup.ExecuteReader
             Dim qry As Integer
             rdr.Read()
 
@@ -152,11 +152,11 @@ Partial Public Class Form1
         cn.Apri()
 
         Try
-            Dim cls As New OleDbCommand("select * from AXEND where Giorno = ? and mese = ? and anno = ?", cn.connessione)
-            cls.Parameters.AddWithValue("@giorno", g25.Text.Trim)
-            cls.Parameters.AddWithValue("@mese", Label1.Text)
-            cls.Parameters.AddWithValue("@anno", Label2.Text)
-            Dim rdr As OleDbDataReader = cls.ExecuteReader
+            Dim lookup As New OleDbCommand("select * from AXEND where Giorno = ? and mese = ? and anno = ?", cn.connessione)
+            lookup.Parameters.AddWithValue("@giorno", g25.Text.Trim)
+            lookup.Parameters.AddWithValue("@mese", Label1.Text)
+            lookup.Parameters.AddWithValue("@anno", Label2.Text)
+            Dim rdr As OleDbDataReader = lookup.ExecuteReader
             Dim qry As Integer
             rdr.Read()
 
@@ -212,11 +212,11 @@ Partial Public Class Form1
         cn.Apri()
 
         Try
-            Dim cls As New OleDbCommand("select * from AXEND where Giorno = ? and mese = ? and anno = ?", cn.connessione)
-            cls.Parameters.AddWithValue("@giorno", g26.Text.Trim)
-            cls.Parameters.AddWithValue("@mese", Label1.Text)
-            cls.Parameters.AddWithValue("@anno", Label2.Text)
-            Dim rdr As OleDbDataReader = cls.ExecuteReader
+            Dim lookup As New OleDbCommand("select * from AXEND where Giorno = ? and mese = ? and anno = ?", cn.connessione)
+            lookup.Parameters.AddWithValue("@giorno", g26.Text.Trim)
+            lookup.Parameters.AddWithValue("@mese", Label1.Text)
+            lookup.Parameters.AddWithValue("@anno", Label2.Text)
+            Dim rdr As OleDbDataReader = lookup.ExecuteReader
             Dim qry As Integer
             rdr.Read()
 
@@ -272,11 +272,11 @@ Partial Public Class Form1
         cn.Apri()
 
         Try
-            Dim cls As New OleDbCommand("select * from AXEND where Giorno = ? and mese = ? and anno = ?", cn.connessione)
-            cls.Parameters.AddWithValue("@giorno", g27.Text.Trim)
-            cls.Parameters.AddWithValue("@mese", Label1.Text)
-            cls.Parameters.AddWithValue("@anno", Label2.Text)
-            Dim rdr As OleDbDataReader = cls.ExecuteReader
+            Dim lookup As New OleDbCommand("select * from AXEND where Giorno = ? and mese = ? and anno = ?", cn.connessione)
+            lookup.Parameters.AddWithValue("@giorno", g27.Text.Trim)
+            lookup.Parameters.AddWithValue("@mese", Label1.Text)
+            lookup.Parameters.AddWithValue("@anno", Label2.Text)
+            Dim rdr As OleDbDataReader = lookup.ExecuteReader
             Dim qry As Integer
             rdr.Read()
 
@@ -332,11 +332,11 @@ Partial Public Class Form1
         cn.Apri()
 
         Try
-            Dim cls As New OleDbCommand("select * from AXEND where Giorno = ? and mese = ? and anno = ?", cn.connessione)
-            cls.Parameters.AddWithValue("@giorno", g28.Text.Trim)
-            cls.Parameters.AddWithValue("@mese", Label1.Text)
-            cls.Parameters.AddWithValue("@anno", Label2.Text)
-            Dim rdr As OleDbDataReader = cls.ExecuteReader
+            Dim lookup As New OleDbCommand("select * from AXEND where Giorno = ? and mese = ? and anno = ?", cn.connessione)
+            lookup.Parameters.AddWithValue("@giorno", g28.Text.Trim)
+            lookup.Parameters.AddWithValue("@mese", Label1.Text)
+            lookup.Parameters.AddWithValue("@anno", Label2.Text)
+            Dim rdr As OleDbDataReader = lookup.ExecuteReader
             Dim qry As Integer
             rdr.Read()
 
@@ -392,11 +392,11 @@ Partial Public Class Form1
         cn.Apri()
 
         Try
-            Dim cls As New OleDbCommand("select * from AXEND where Giorno = ? and mese = ? and anno = ?", cn.connessione)
-            cls.Parameters.AddWithValue("@giorno", g29.Text.Trim)
-            cls.Parameters.AddWithValue("@mese", Label1.Text)
-            cls.Parameters.AddWithValue("@anno", Label2.Text)
-            Dim rdr As OleDbDataReader = cls.ExecuteReader
+            Dim lookup As New OleDbCommand("select * from AXEND where Giorno = ? and mese = ? and anno = ?", cn.connessione)
+            lookup.Parameters.AddWithValue("@giorno", g29.Text.Trim)
+            lookup.Parameters.AddWithValue("@mese", Label1.Text)
+            lookup.Parameters.AddWithValue("@anno", Label2.Text)
+            Dim rdr As OleDbDataReader = lookup.ExecuteReader
             Dim qry As Integer
             rdr.Read()
 
@@ -452,11 +452,11 @@ Partial Public Class Form1
         cn.Apri()
 
         Try
-            Dim cls As New OleDbCommand("select * from AXEND where Giorno = ? and mese = ? and anno = ?", cn.connessione)
-            cls.Parameters.AddWithValue("@giorno", g30.Text.Trim)
-            cls.Parameters.AddWithValue("@mese", Label1.Text)
-            cls.Parameters.AddWithValue("@anno", Label2.Text)
-            Dim rdr As OleDbDataReader = cls.ExecuteReader
+            Dim lookup As New OleDbCommand("select * from AXEND where Giorno = ? and mese = ? and anno = ?", cn.connessione)
+            lookup.Parameters.AddWithValue("@giorno", g30.Text.Trim)
+            lookup.Parameters.AddWithValue("@mese", Label1.Text)
+            lookup.Parameters.AddWithValue("@anno", Label2.Text)
+            Dim rdr As OleDbDataReader = lookup.ExecuteReader
             Dim qry As Integer
             rdr.Read()
 
@@ -512,11 +512,11 @@ Partial Public Class Form1
         cn.Apri()
 
         Try
-            Dim cls As New OleDbCommand("select * from AXEND where Giorno = ? and mese = ? and anno = ?", cn.connessione)
-            cls.Parameters.AddWithValue("@giorno", g31.Text.Trim)
-            cls.Parameters.AddWithValue("@mese", Label1.Text)
-            cls.Parameters.AddWithValue("@anno", Label2.Text)
-            Dim rdr As OleDbDataReader = cls.ExecuteReader
+            Dim lookup As New OleDbCommand("select * from AXEND where Giorno = ? and mese = ? and anno = ?", cn.connessione)
+            lookup.Parameters.AddWithValue("@giorno", g31.Text.Trim)
+            lookup.Parameters.AddWithValue("@mese", Label1.Text)
+            lookup.Parameters.AddWithValue("@anno", Label2.Text)
+            Dim rdr As OleDbDataReader = lookup.ExecuteReader
             Dim qry As Integer
             rdr.Read()
 

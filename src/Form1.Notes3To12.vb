@@ -44,12 +44,12 @@ Partial Public Class Form1
                     rdr1.Close()
                 Else
                     ' Clearing the box removes the day's row instead of storing an empty note.
-                    Dim sqlUp As String = "DELETE * from AXEND where [Giorno] = ? and mese = ? and anno = ?"
-                    Dim comando2Up As OleDbCommand = New OleDbCommand(sqlUp, bridge.connessione)
-                    comando2Up.Parameters.AddWithValue("@giorno", g04.Text.Trim)
-                    comando2Up.Parameters.AddWithValue("@mese", Label1.Text)
-                    comando2Up.Parameters.AddWithValue("@anno", Label2.Text)
-                    Dim rowUp As Integer = comando2Up.ExecuteNonQuery()
+                    Dim sqlDel As String = "DELETE * from AXEND where [Giorno] = ? and mese = ? and anno = ?"
+                    Dim comando2Del As OleDbCommand = New OleDbCommand(sqlDel, bridge.connessione)
+                    comando2Del.Parameters.AddWithValue("@giorno", g04.Text.Trim)
+                    comando2Del.Parameters.AddWithValue("@mese", Label1.Text)
+                    comando2Del.Parameters.AddWithValue("@anno", Label2.Text)
+                    Dim rowDel As Integer = comando2Del.ExecuteNonQuery()
                     rdr1.Close()
                 End If
             Else
@@ -110,12 +110,12 @@ Partial Public Class Form1
                     Dim rowUp As Integer = comando2Up.ExecuteNonQuery()
                     rdr1.Close()
                 Else
-                    Dim sqlUp As String = "DELETE * from AXEND where [Giorno] = ? and mese = ? and anno = ?"
-                    Dim comando2Up As OleDbCommand = New OleDbCommand(sqlUp, bridge.connessione)
-                    comando2Up.Parameters.AddWithValue("@giorno", g05.Text.Trim)
-                    comando2Up.Parameters.AddWithValue("@mese", Label1.Text)
-                    comando2Up.Parameters.AddWithValue("@anno", Label2.Text)
-                    Dim rowUp As Integer = comando2Up.ExecuteNonQuery()
+                    Dim sqlDel As String = "DELETE * from AXEND where [Giorno] = ? and mese = ? and anno = ?"
+                    Dim comando2Del As OleDbCommand = New OleDbCommand(sqlDel, bridge.connessione)
+                    comando2Del.Parameters.AddWithValue("@giorno", g05.Text.Trim)
+                    comando2Del.Parameters.AddWithValue("@mese", Label1.Text)
+                    comando2Del.Parameters.AddWithValue("@anno", Label2.Text)
+                    Dim rowDel As Integer = comando2Del.ExecuteNonQuery()
                     rdr1.Close()
                 End If
             Else
@@ -166,12 +166,12 @@ Partial Public Class Form1
                     Dim rowUp As Integer = comando2Up.ExecuteNonQuery()
                     rdr1.Close()
                 Else
-                    Dim sqlUp As String = "DELETE * from AXEND where [Giorno] = ? and mese = ? and anno = ?"
-                    Dim comando2Up As OleDbCommand = New OleDbCommand(sqlUp, bridge.connessione)
-                    comando2Up.Parameters.AddWithValue("@giorno", g06.Text.Trim)
-                    comando2Up.Parameters.AddWithValue("@mese", Label1.Text)
-                    comando2Up.Parameters.AddWithValue("@anno", Label2.Text)
-                    Dim rowUp As Integer = comando2Up.ExecuteNonQuery()
+                    Dim sqlDel As String = "DELETE * from AXEND where [Giorno] = ? and mese = ? and anno = ?"
+                    Dim comando2Del As OleDbCommand = New OleDbCommand(sqlDel, bridge.connessione)
+                    comando2Del.Parameters.AddWithValue("@giorno", g06.Text.Trim)
+                    comando2Del.Parameters.AddWithValue("@mese", Label1.Text)
+                    comando2Del.Parameters.AddWithValue("@anno", Label2.Text)
+                    Dim rowDel As Integer = comando2Del.ExecuteNonQuery()
                     rdr1.Close()
                 End If
             Else
@@ -222,12 +222,12 @@ Partial Public Class Form1
                     Dim rowUp As Integer = comando2Up.ExecuteNonQuery()
                     rdr1.Close()
                 Else
-                    Dim sqlUp As String = "DELETE * from AXEND where [Giorno] = ? and mese = ? and anno = ?"
-                    Dim comando2Up As OleDbCommand = New OleDbCommand(sqlUp, bridge.connessione)
-                    comando2Up.Parameters.AddWithValue("@giorno", g08.Text.Trim)
-                    comando2Up.Parameters.AddWithValue("@mese", Label1.Text)
-                    comando2Up.Parameters.AddWithValue("@anno", Label2.Text)
-                    Dim rowUp As Integer = comando2Up.ExecuteNonQuery()
+                    Dim sqlDel As String = "DELETE * from AXEND where [Giorno] = ? and mese = ? and anno = ?"
+                    Dim comando2Del As OleDbCommand = New OleDbCommand(sqlDel, bridge.connessione)
+                    comando2Del.Parameters.AddWithValue("@giorno", g08.Text.Trim)
+                    comando2Del.Parameters.AddWithValue("@mese", Label1.Text)
+                    comando2Del.Parameters.AddWithValue("@anno", Label2.Text)
+                    Dim rowDel As Integer = comando2Del.ExecuteNonQuery()
                     rdr1.Close()
                 End If
             Else
@@ -278,12 +278,12 @@ Partial Public Class Form1
                     Dim rowUp As Integer = comando2Up.ExecuteNonQuery()
                     rdr1.Close()
                 Else
-                    Dim sqlUp As String = "DELETE * from AXEND where [Giorno] = ? and mese = ? and anno = ?"
-                    Dim comando2Up As OleDbCommand = New OleDbCommand(sqlUp, bridge.connessione)
-                    comando2Up.Parameters.AddWithValue("@giorno", g09.Text.Trim)
-                    comando2Up.Parameters.AddWithValue("@mese", Label1.Text)
-                    comando2Up.Parameters.AddWithValue("@anno", Label2.Text)
-                    Dim rowUp As Integer = comando2Up.ExecuteNonQuery()
+                    Dim sqlDel As String = "DELETE * from AXEND where [Giorno] = ? and mese = ? and anno = ?"
+                    Dim comando2Del As OleDbCommand = New OleDbCommand(sqlDel, bridge.connessione)
+                    comando2Del.Parameters.AddWithValue("@giorno", g09.Text.Trim)
+                    comando2Del.Parameters.AddWithValue("@mese", Label1.Text)
+                    comando2Del.Parameters.AddWithValue("@anno", Label2.Text)
+                    Dim rowDel As Integer = comando2Del.ExecuteNonQuery()
                     rdr1.Close()
                 End If
             Else
@@ -334,12 +334,12 @@ Partial Public Class Form1
                     Dim rowUp As Integer = comando2Up.ExecuteNonQuery()
                     rdr1.Close()
                 Else
-                    Dim sqlUp As String = "DELETE * from AXEND where [Giorno] = ? and mese = ? and anno = ?"
-                    Dim comando2Up As OleDbCommand = New OleDbCommand(sqlUp, bridge.connessione)
-                    comando2Up.Parameters.AddWithValue("@giorno", g10.Text.Trim)
-                    comando2Up.Parameters.AddWithValue("@mese", Label1.Text)
-                    comando2Up.Parameters.AddWithValue("@anno", Label2.Text)
-                    Dim rowUp As Integer = comando2Up.ExecuteNonQuery()
+                    Dim sqlDel As String = "DELETE * from AXEND where [Giorno] = ? and mese = ? and anno = ?"
+                    Dim comando2Del As OleDbCommand = New OleDbCommand(sqlDel, bridge.connessione)
+                    comando2Del.Parameters.AddWithValue("@giorno", g10.Text.Trim)
+                    comando2Del.Parameters.AddWithValue("@mese", Label1.Text)
+                    comando2Del.Parameters.AddWithValue("@anno", Label2.Text)
+                    Dim rowDel As Integer = comando2Del.ExecuteNonQuery()
                     rdr1.Close()
                 End If
             Else
@@ -390,12 +390,12 @@ Partial Public Class Form1
                     Dim rowUp As Integer = comando2Up.ExecuteNonQuery()
                     rdr1.Close()
                 Else
-                    Dim sqlUp As String = "DELETE * from AXEND where [Giorno] = ? and mese = ? and anno = ?"
-                    Dim comando2Up As OleDbCommand = New OleDbCommand(sqlUp, bridge.connessione)
-                    comando2Up.Parameters.AddWithValue("@giorno", g11.Text.Trim)
-                    comando2Up.Parameters.AddWithValue("@mese", Label1.Text)
-                    comando2Up.Parameters.AddWithValue("@anno", Label2.Text)
-                    Dim rowUp As Integer = comando2Up.ExecuteNonQuery()
+                    Dim sqlDel As String = "DELETE * from AXEND where [Giorno] = ? and mese = ? and anno = ?"
+                    Dim comando2Del As OleDbCommand = New OleDbCommand(sqlDel, bridge.connessione)
+                    comando2Del.Parameters.AddWithValue("@giorno", g11.Text.Trim)
+                    comando2Del.Parameters.AddWithValue("@mese", Label1.Text)
+                    comando2Del.Parameters.AddWithValue("@anno", Label2.Text)
+                    Dim rowDel As Integer = comando2Del.ExecuteNonQuery()
                     rdr1.Close()
                 End If
             Else
@@ -446,12 +446,12 @@ Partial Public Class Form1
                     Dim rowUp As Integer = comando2Up.ExecuteNonQuery()
                     rdr1.Close()
                 Else
-                    Dim sqlUp As String = "DELETE * from AXEND where [Giorno] = ? and mese = ? and anno = ?"
-                    Dim comando2Up As OleDbCommand = New OleDbCommand(sqlUp, bridge.connessione)
-                    comando2Up.Parameters.AddWithValue("@giorno", g12.Text.Trim)
-                    comando2Up.Parameters.AddWithValue("@mese", Label1.Text)
-                    comando2Up.Parameters.AddWithValue("@anno", Label2.Text)
-                    Dim rowUp As Integer = comando2Up.ExecuteNonQuery()
+                    Dim sqlDel As String = "DELETE * from AXEND where [Giorno] = ? and mese = ? and anno = ?"
+                    Dim comando2Del As OleDbCommand = New OleDbCommand(sqlDel, bridge.connessione)
+                    comando2Del.Parameters.AddWithValue("@giorno", g12.Text.Trim)
+                    comando2Del.Parameters.AddWithValue("@mese", Label1.Text)
+                    comando2Del.Parameters.AddWithValue("@anno", Label2.Text)
+                    Dim rowDel As Integer = comando2Del.ExecuteNonQuery()
                     rdr1.Close()
                 End If
             Else
@@ -502,12 +502,12 @@ Partial Public Class Form1
                     Dim rowUp As Integer = comando2Up.ExecuteNonQuery()
                     rdr1.Close()
                 Else
-                    Dim sqlUp As String = "DELETE * from AXEND where [Giorno] = ? and mese = ? and anno = ?"
-                    Dim comando2Up As OleDbCommand = New OleDbCommand(sqlUp, bridge.connessione)
-                    comando2Up.Parameters.AddWithValue("@giorno", g13.Text.Trim)
-                    comando2Up.Parameters.AddWithValue("@mese", Label1.Text)
-                    comando2Up.Parameters.AddWithValue("@anno", Label2.Text)
-                    Dim rowUp As Integer = comando2Up.ExecuteNonQuery()
+                    Dim sqlDel As String = "DELETE * from AXEND where [Giorno] = ? and mese = ? and anno = ?"
+                    Dim comando2Del As OleDbCommand = New OleDbCommand(sqlDel, bridge.connessione)
+                    comando2Del.Parameters.AddWithValue("@giorno", g13.Text.Trim)
+                    comando2Del.Parameters.AddWithValue("@mese", Label1.Text)
+                    comando2Del.Parameters.AddWithValue("@anno", Label2.Text)
+                    Dim rowDel As Integer = comando2Del.ExecuteNonQuery()
                     rdr1.Close()
                 End If
             Else

@@ -39,8 +39,8 @@ Partial Public Class Form1
                     ' Exit Try jumps past End Try, so Chiudi still runs.
                     Exit Try
                 Else
-                    Dim sqlupdate As String = "DELETE * from AXEND where [Giorno] = ? and mese = ? and anno = ?"
-                    Dim MyCommand As OleDbCommand = New OleDbCommand(sqlupdate, CN.connessione)
+                    Dim sqldelete As String = "DELETE * from AXEND where [Giorno] = ? and mese = ? and anno = ?"
+                    Dim MyCommand As OleDbCommand = New OleDbCommand(sqldelete, CN.connessione)
                     MyCommand.Parameters.AddWithValue("@giorno", g41.Text.Trim)
                     MyCommand.Parameters.AddWithValue("@mese", Label1.Text)
                     MyCommand.Parameters.AddWithValue("@anno", Label2.Text)
@@ -103,8 +103,8 @@ Partial Public Class Form1
                     RSET.Close()
                     Exit Try
                 Else
-                    Dim sqlupdate As String = "DELETE * from AXEND where [Giorno] = ? and mese = ? and anno = ?"
-                    Dim MyCommand As OleDbCommand = New OleDbCommand(sqlupdate, CN.connessione)
+                    Dim sqldelete As String = "DELETE * from AXEND where [Giorno] = ? and mese = ? and anno = ?"
+                    Dim MyCommand As OleDbCommand = New OleDbCommand(sqldelete, CN.connessione)
                     MyCommand.Parameters.AddWithValue("@giorno", g42.Text.Trim)
                     MyCommand.Parameters.AddWithValue("@mese", Label1.Text)
                     MyCommand.Parameters.AddWithValue("@anno", Label2.Text)
