@@ -291,7 +291,7 @@ Partial Public Class Form1
         Label2.Text = NumericUpDown1.Value
     End Sub
 
-    Private Sub HeaderLable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HeaderLabel.Click
+    Private Sub HeaderLabel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HeaderLabel.Click
 
     End Sub
 
